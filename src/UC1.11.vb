@@ -1,0 +1,268 @@
+Option Strict Off
+Option Explicit On
+
+Imports Outlook = Microsoft.Office.Interop.Outlook
+Imports ElnetoShared
+
+Partial Public Class UC1
+    Inherits System.Windows.Forms.UserControl
+
+#Region "Signatures"
+
+    ''' <summary>
+    ''' Compares two task items on the fields switched on in row 3 of m_options and removes
+    ''' duplicatedItem when every enabled field matches. Returns 0 when they differ or are not both
+    ''' tasks, 1 when the duplicate was removed, and 2 when an error was trapped.
+    ''' </summary>
+    Private Function TaskEliminateDuplicate(ByRef item As Object, ByRef duplicatedItem As Object, ByRef inDemo As Boolean, Optional ByRef moveToFolder As Outlook.MAPIFolder = Nothing) As Integer
+
+        TaskEliminateDuplicate = 0
+
+        ' Any failure jumps to the handler, which warns the user, writes a repair hint to the
+        ' report and returns 2.
+        On Error GoTo TaskEliminateDuplicate_Error
+
+        ' The handler reads this marker to pick how much item detail to show. It stays 0 until the
+        ' first field check runs, so an error during the type test or the opening log gets the
+        ' shortest message.
+        Dim mlii_LastLineNumber As Integer
+
+        If OutlookTypeName(item) = "TaskItem" And OutlookTypeName(duplicatedItem) = "TaskItem" Then
+
+            WriteToLog("CompareTasks", "Comparing tasks: " & vbCrLf & _
+               "Due Date: " & duplicatedItem.DueDate & " Subject: " & duplicatedItem.Subject & vbCrLf & _
+               "Due Date: " & item.DueDate & " Subject: " & item.Subject)
+
+            Dim result As Boolean = True
+
+            ' Each check runs only while result is still True, so the first field that differs
+            ' ends the comparison and later fields are never read.
+            If result Then
+                mlii_LastLineNumber = 12
+                ' The options hold text, so only the exact string "True" enables a check. Columns
+                ' 1 to 8 of row 3 select subject, due date, start date, status, importance,
+                ' percent complete, owner and body.
+                If m_options(3, 1) = "True" Then
+                    If item.Subject <> duplicatedItem.Subject Then
+                        result = False
+                        WriteToLog("CompareTasks", "Subjects are different")
+                    End If
+                End If
+            End If
+
+            If result Then
+                mlii_LastLineNumber = 14
+                If m_options(3, 2) = "True" Then
+                    If item.DueDate <> duplicatedItem.DueDate Then
+                        result = False
+                        WriteToLog("CompareTasks", "DueDates are different: " & item.DueDate & "; " & duplicatedItem.DueDate)
+                    End If
+                End If
+            End If
+
+            If result Then
+                mlii_LastLineNumber = 16
+                If m_options(3, 3) = "True" Then
+                    ' Start dates only need to fall within m_compareWithinSeconds of each other,
+                    ' and either order gives the same gap. For example, 10:00:00 and 10:00:45
+                    ' differ by 45 seconds and still match when the limit is 60.
+                    Dim tmp As Integer = CInt(Math.Abs(DateDiff(DateInterval.Second, CDate(item.StartDate), CDate(duplicatedItem.StartDate))))
+                    If tmp > m_compareWithinSeconds Then
+                        result = False
+                        WriteToLog("CompareTasks", "StartDates are different: " & item.StartDate & "; " & duplicatedItem.StartDate)
+                    End If
+                End If
+            End If
+
+            If result Then
+                mlii_LastLineNumber = 18
+                If m_options(3, 4) = "True" Then
+                    If item.Status <> duplicatedItem.Status Then
+                        result = False
+                        WriteToLog("CompareTasks", "Statuses are different")
+                    End If
+                End If
+            End If
+
+            If result Then
+                mlii_LastLineNumber = 20
+                If m_options(3, 5) = "True" Then
+                    If item.Importance <> duplicatedItem.Importance Then
+                        result = False
+                        WriteToLog("CompareTasks", "Importance are different")
+                    End If
+                End If
+            End If
+
+            If result Then
+                mlii_LastLineNumber = 22
+                If m_options(3, 6) = "True" Then
+                    If item.PercentComplete <> duplicatedItem.PercentComplete Then
+                        result = False
+                        WriteToLog("CompareTasks", "PercentCompletes are different")
+                    End If
+                End If
+            End If
+
+            If result Then
+                mlii_LastLineNumber = 24
+                If m_options(3, 7) = "True" Then
+                    If item.Owner <> duplicatedItem.Owner Then
+                        result = False
+                        WriteToLog("CompareTasks", "Owners are different")
+                    End If
+                End If
+            End If
+
+            If result Then
+                mlii_LastLineNumber = 26
+                If m_options(3, 8) = "True" Then
+                    mlii_LastLineNumber = 182
+                    Dim item1 As String = item.body
+                    mlii_LastLineNumber = 184
+                    ' Both bodies go through Strip before comparing, so they are compared in the
+                    ' same form.
+                    item1 = Strip(item1)
+                    mlii_LastLineNumber = 186
+                    Dim item2 As String = duplicatedItem.body
+                    mlii_LastLineNumber = 188
+                    item2 = Strip(item2)
+                    mlii_LastLineNumber = 189
+                    If item1 <> item2 Then
+                        result = False
+                        WriteToLog("CompareTasks", "Bodies are different")
+                    End If
+                End If
+            End If
+
+            mlii_LastLineNumber = 28
+            If result Then
+                DeleteItem(duplicatedItem, moveToFolder)
+                ' duplicatedItem is passed ByRef, so this clears the caller's reference to the
+                ' removed item as well.
+                duplicatedItem = Nothing
+                TaskEliminateDuplicate = 1
+                Exit Function
+            End If
+        Else
+            ' A type mismatch is logged but not treated as an error, so the function still returns
+            ' 0.
+            WriteToLog("CompareTask", "Incorrect types passed in: " & OutlookTypeName(item) & " and " & OutlookTypeName(duplicatedItem))
+        End If
+
+        Exit Function
+
+TaskEliminateDuplicate_Error:
+
+        ' Restores the default cursor before the message box, in case a wait cursor is showing.
+        System.Windows.Forms.Cursor.Current = Cursors.Default
+
+        If mlii_LastLineNumber < 10 Then
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+        ElseIf mlii_LastLineNumber < 11 Then
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+        Else
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+        End If
+        WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
+        TaskEliminateDuplicate = 2
+        ' The trapped error is cleared so it does not carry into the caller's Err object.
+        Err.Clear()
+
+    End Function
+
+    ''' <summary>
+    ''' Compares two note items on the fields switched on in row 4 of m_options and removes
+    ''' duplicatedItem on a full match. Return codes are the same as for TaskEliminateDuplicate: 0,
+    ''' 1 or 2.
+    ''' </summary>
+    Private Function NoteEliminateDuplicate(ByRef item As Object, ByRef duplicatedItem As Object, ByRef inDemo As Boolean, Optional ByRef moveToFolder As Outlook.MAPIFolder = Nothing) As Integer
+
+        NoteEliminateDuplicate = 0
+
+        On Error GoTo NoteEliminateDuplicate_Error
+
+        Dim mlii_LastLineNumber As Integer
+
+        If OutlookTypeName(item) = "NoteItem" And OutlookTypeName(duplicatedItem) = "NoteItem" Then
+
+            WriteToLog("CompareNotes", "Comparing Notes: " & vbCrLf & _
+             "Subject: " & duplicatedItem.Subject & vbCrLf & _
+             "Subject: " & item.Subject)
+
+            Dim result As Boolean = True
+
+            If result Then
+                mlii_LastLineNumber = 12
+                ' Columns 1 to 3 of row 4 select subject, color and body. Each is checked only
+                ' while the earlier enabled fields have matched.
+                If m_options(4, 1) = "True" Then
+                    If item.Subject <> duplicatedItem.Subject Then
+                        result = False
+                        WriteToLog("CompareNotes", "Subjects are different")
+                    End If
+                End If
+            End If
+            If result Then
+                mlii_LastLineNumber = 12
+                If m_options(4, 2) = "True" Then
+                    If item.Color <> duplicatedItem.Color Then
+                        result = False
+                        WriteToLog("CompareNotes", "Colors are different")
+                    End If
+                End If
+            End If
+
+            If result Then
+                mlii_LastLineNumber = 26
+                If m_options(4, 3) = "True" Then
+                    mlii_LastLineNumber = 182
+                    Dim item1 As String = item.body
+                    mlii_LastLineNumber = 184
+                    item1 = Strip(item1)
+                    mlii_LastLineNumber = 186
+                    Dim item2 As String = duplicatedItem.body
+                    mlii_LastLineNumber = 188
+                    item2 = Strip(item2)
+                    mlii_LastLineNumber = 189
+                    If item1 <> item2 Then
+                        result = False
+                        WriteToLog("CompareNotes", "Bodies are different")
+                    End If
+                End If
+            End If
+
+            mlii_LastLineNumber = 28
+            If result Then
+                DeleteItem(duplicatedItem, moveToFolder)
+                ' This clears the caller's reference as well, because the parameter is ByRef.
+                duplicatedItem = Nothing
+                NoteEliminateDuplicate = 1
+                Exit Function
+            End If
+        Else
+            WriteToLog("CompareNote", "Incorrect types passed in: " & OutlookTypeName(item) & " and " & OutlookTypeName(duplicatedItem))
+        End If
+
+        Exit Function
+
+NoteEliminateDuplicate_Error:
+
+        System.Windows.Forms.Cursor.Current = Cursors.Default
+
+        If mlii_LastLineNumber < 10 Then
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+        ElseIf mlii_LastLineNumber < 11 Then
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+        Else
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+        End If
+        WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
+        NoteEliminateDuplicate = 2
+        Err.Clear()
+
+    End Function
+
+#End Region
+
+    End Class

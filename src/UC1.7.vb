@@ -1,0 +1,722 @@
+Imports Microsoft.VisualBasic.ControlChars
+
+Imports Microsoft.VisualBasic
+Imports Microsoft.Office.Interop
+
+Imports System.IO.Path
+Imports System.IO.Directory
+Imports System.Runtime.InteropServices
+Imports System.ComponentModel
+
+Imports ElnetoAddinForm
+Imports ElnetoInterfaceEngine
+Imports ElnetoShared
+Imports ElnetoShared.CYSUtil
+Imports ElnetoShared.YesNoToAll
+Imports ElnetoShared.CExportFormat
+Imports ElnetoShared.CFormatOptions
+Imports ElnetoShared.CExportOptions
+Imports ElnetoRegistration
+
+Imports Microsoft.Win32
+
+Partial Public Class UC1
+    Inherits System.Windows.Forms.UserControl
+
+
+    ''' <summary>
+    ''' Each message is saved to the log under the current m_section and also copied to the report
+    ''' file the user can open at the end.
+    ''' </summary>
+    Private Sub WriteToLog(ByRef title As String, ByRef msg As String)
+        Dim clog As New ElnetoShared.CLog
+
+        clog.SaveMessage(m_section, title & "(" & m_section & ")", msg, False)
+
+        clog = Nothing
+
+        WriteToReport("Eliminate Duplicates Report.txt", msg, True)
+    End Sub
+
+
+    Private Sub vsIndexTab1_SelectedIndexChanging(ByVal sender As Object, _
+        ByVal e As C1.Win.C1Command.SelectedIndexChangingEventArgs) _
+        Handles vsIndexTab1.SelectedIndexChanging
+
+        ' The tab order must match this list. m_section names the settings section, the log
+        ' section and the message captions used by every later step.
+        If e.NewIndex = 0 Then
+            m_section = "DuplicateEliminatorEmails"
+        ElseIf e.NewIndex = 1 Then
+            m_section = "DuplicateEliminatorContacts"
+        ElseIf e.NewIndex = 2 Then
+            m_section = "DuplicateEliminatorAppointments"
+        ElseIf e.NewIndex = 3 Then
+            m_section = "DuplicateEliminatorTasks"
+        ElseIf e.NewIndex = 4 Then
+            m_section = "DuplicateEliminatorNotes"
+        ElseIf e.NewIndex = 5 Then
+            m_section = "DuplicateEliminatorJournals"
+        ElseIf e.NewIndex = 6 Then
+            m_section = "DuplicateEliminatorPosts"
+        ElseIf e.NewIndex = 7 Then
+            m_section = "DuplicateEliminatorAcross"
+        End If
+    End Sub
+
+
+    Private Sub DeleteDuplicates(ByRef indexType As Short)
+        On Error GoTo ErrHandler
+        Dim folder As Outlook.MAPIFolder
+        Dim moveToFolder As Outlook.MAPIFolder
+        Dim folderName As CFolder
+        Dim folderEntryId As String
+        Dim folderStoreId As String
+
+        Dim acrossFolder As Outlook.MAPIFolder
+        Dim acrossFolderInfo As CFolder
+
+        Dim folderList As Collection
+        Dim folderIndex As Integer
+
+        Dim tab As Integer
+
+        Dim folders As Collection
+
+
+        Dim eliminationCount As Integer
+
+        'Folder list indexes
+        Dim cfoldersIdx As Integer
+        Dim aflIdx As Integer
+
+        'Across folders loop index
+        Dim index As Integer
+
+        Dim aborted As Boolean
+
+        Dim moveToTextBox As C1.Win.C1Input.C1TextBox
+        Dim deleteButton As C1.Win.C1Input.C1Button
+        Dim moveOption As RadioButton
+        Dim localizedFolderName As C1.Win.C1SuperTooltip.C1SuperLabel
+
+        Dim foldersCount As Integer
+        Dim foldersText As String
+        Dim msgText As String
+        Dim nextLine As String
+
+        ' The tab index chooses which set of controls is used. It must be 0 to 7; any other value
+        ' leaves them Nothing, and the first use jumps to ErrHandler.
+        tab = vsIndexTab1.SelectedIndex
+
+        If tab = 0 Then
+            moveToTextBox = txtMoveTo1
+            deleteButton = cmdDelete1
+            moveOption = optDelete1
+            localizedFolderName = lblFolderName1
+        ElseIf tab = 1 Then
+            moveToTextBox = txtMoveTo2
+            deleteButton = cmdDelete2
+            moveOption = optDelete2
+            localizedFolderName = lblFolderName2
+        ElseIf tab = 2 Then
+            moveToTextBox = txtMoveTo3
+            deleteButton = cmdDelete3
+            moveOption = optDelete3
+            localizedFolderName = lblFolderName3
+        ElseIf tab = 3 Then
+            moveToTextBox = txtMoveTo4
+            deleteButton = cmdDelete4
+            moveOption = optDelete4
+            localizedFolderName = lblFolderName4
+        ElseIf tab = 4 Then
+            moveToTextBox = txtMoveTo5
+            deleteButton = cmdDelete5
+            moveOption = optDelete5
+            localizedFolderName = lblFolderName5
+        ElseIf tab = 5 Then
+            moveToTextBox = txtMoveTo6
+            deleteButton = cmdDelete6
+            moveOption = optDelete6
+            localizedFolderName = lblFolderName6
+        ElseIf tab = 6 Then
+            moveToTextBox = txtMoveTo7
+            deleteButton = cmdDelete7
+            moveOption = optDelete7
+            localizedFolderName = lblFolderName7
+        ElseIf tab = 7 Then
+            moveToTextBox = txtMoveTo8
+            deleteButton = cmdDelete8
+            moveOption = optDelete8
+            localizedFolderName = lblFolderName8
+        End If
+
+        ' em records the last step reached, and ErrHandler prints it as the "line" where a failure
+        ' happened. Each step sets its own value, so a new step needs a number not used elsewhere
+        ' in this method.
+        Dim em As Integer = 2
+
+
+        Dim engine As IEngineAPI
+        engine = m_host.engine
+        ' optDelete checked means delete. Otherwise the items are moved, which needs a folder that
+        ' resolves.
+        If Not moveOption.Checked Then
+            Dim moveToFolderInfo As CFolder
+
+            ' A folder picked in this session for this type comes first. If there is none, the
+            ' entry and store ids saved under m_section in the settings are used.
+            moveToFolderInfo = m_moveToFolderList(indexType)
+
+            If moveToFolderInfo Is Nothing Then
+                folderEntryId = GetSetting(YSUtil_GetAppTitle, m_section, "MoveToFolderEntryId", "")
+                folderStoreId = GetSetting(YSUtil_GetAppTitle, m_section, "MoveToFolderStoreId", "")
+
+                moveToFolder = engine.YSGetFolder(folderEntryId, folderStoreId)
+            Else
+                moveToFolder = engine.YSGetFolder(moveToFolderInfo.EntryId, moveToFolderInfo.StoreId)
+            End If
+
+            em = 4
+
+            ' Nothing has been changed yet at this point, so leaving here keeps the button text
+            ' and enabled state as they were.
+            If moveToFolder Is Nothing Then
+                If moveToTextBox.Text = "" Then
+                    MsgBox(YSUtil_GetHelpForControl(m_langStrings, 89) & vbCrLf & YSUtil_GetHelpForControl(m_langStrings, 90), 0, YSUtil_GetHelpForControl(m_langStrings, 91))
+                Else
+                    MsgBox(YSUtil_GetHelpForControl(m_langStrings, 92) & moveToTextBox.Text & YSUtil_GetHelpForControl(m_langStrings, 93) & vbCrLf & YSUtil_GetHelpForControl(m_langStrings, 94), 0, YSUtil_GetHelpForControl(m_langStrings, 95))
+                End If
+
+                Exit Sub
+            End If
+        Else
+            moveToFolder = Nothing
+        End If
+
+        em = 6
+
+        deleteButton.Text = YSUtil_GetHelpForControl(m_langStrings, 96)
+        deleteButton.Enabled = False
+        Dim cancelClicked As Boolean
+
+        Dim duplicatesCount As Integer
+
+        cancelClicked = False
+
+        duplicatesCount = 0
+        m_everyOccurrence = 0
+
+        folders = m_duplicatesFolderList(indexType)
+
+        ' Index 7 is the across-folders mode. Every folder in the selected list is compared with
+        ' every folder in m_duplicatesAcrossFolderList, so 3 folders against 4 means up to 12
+        ' comparisons.
+        If indexType = 7 Then
+
+            em = 8
+
+
+            ' This opens the report for the run before any folder is processed. WriteToLog adds
+            ' each later entry to the same file.
+            WriteToReport("Eliminate Duplicates Report.txt", "Starting To Eliminate Duplicates " & Now(), False)
+
+            'The across folders code
+
+            For cfoldersIdx = 1 To folders.Count
+
+                em = 10
+
+                folderName = CType(folders.Item(cfoldersIdx), CFolder)
+
+                folder = engine.YSGetFolder(folderName.EntryId, folderName.StoreId)
+
+                If Not folder Is Nothing Then
+
+                    For aflIdx = 1 To m_duplicatesAcrossFolderList.Count
+
+                        em = 12
+
+                        acrossFolderInfo = CType(m_duplicatesAcrossFolderList(aflIdx), CFolder)
+
+                        acrossFolder = engine.YSGetFolder(acrossFolderInfo.EntryId, acrossFolderInfo.StoreId)
+
+                        If Not acrossFolder Is Nothing Then
+                            em = 14
+                            Dim recursive As Boolean
+
+                            recursive = False
+
+                            ' A folder paired with itself is only treated as the same folder when
+                            ' name, entry id and store id all match. In that case it gets a
+                            ' single-folder pass of type 7 instead of an across-folders
+                            ' comparison.
+                            If folderName.Name = acrossFolderInfo.Name Then
+                                If folderName.EntryId = acrossFolderInfo.EntryId Then
+                                    If folderName.StoreId = acrossFolderInfo.StoreId Then
+
+                                        em = 16
+
+                                        recursive = True
+
+                                        WriteToLog("DeleteDuplicates", "Same folder name: " & folderName.Name)
+
+                                        If folder.DefaultItemType = Outlook.OlItemType.olPostItem Then
+                                            eliminationCount = EliminateDuplicates(7, folder, moveToFolder)
+                                        Else
+                                            eliminationCount = EliminateDuplicates(7, folder, moveToFolder)
+                                        End If
+                                    End If
+                                End If
+                            End If
+
+                            If Not recursive Then
+                                em = 18
+                                eliminationCount = EliminateDuplicatesAcrossFolders(folder, acrossFolder, moveToFolder)
+                            End If
+                            ' EliminateDuplicates and EliminateDuplicatesAcrossFolders return -1
+                            ' when the user cancels. That stops the inner loop, and the check
+                            ' after the inner loop stops the outer one, so no later folder is
+                            ' touched and the partial count is not reported.
+                            If eliminationCount = -1 Then
+                                cancelClicked = True
+                                Exit For
+                            Else
+                                duplicatesCount = duplicatesCount + eliminationCount
+                            End If
+                        End If
+
+                        acrossFolder = Nothing
+                        acrossFolderInfo = Nothing
+                    Next
+                End If
+
+                folder = Nothing
+                folderName = Nothing
+
+                If cancelClicked Then
+                    Exit For
+                End If
+            Next
+        Else
+
+            em = 30
+
+            For folderIndex = 1 To folders.Count
+
+                em = 32
+
+                folderName = CType(folders.Item(folderIndex), CFolder)
+
+                folder = engine.YSGetFolder(folderName.EntryId, folderName.StoreId)
+
+
+                If Not folder Is Nothing Then
+
+                    em = 34
+
+                    eliminationCount = EliminateDuplicates(indexType, folder, moveToFolder)
+
+                    If eliminationCount = -1 Then
+                        cancelClicked = True
+                        Exit For
+                    Else
+                        duplicatesCount = duplicatesCount + eliminationCount
+                    End If
+                End If
+
+                folder = Nothing
+                folderName = Nothing
+
+
+            Next
+
+        End If
+
+        em = 40
+
+        deleteButton.Text = YSUtil_GetHelpForControl(m_langStrings, 97)
+        deleteButton.Enabled = True
+
+        em = 42
+        Dim boxStyle As Integer
+        Dim ans As MsgBoxResult
+
+        Dim line1 As String
+        Dim endLine As String
+
+        Dim foldersInt As Integer
+
+        Dim shellCommand As String
+
+        ' After a cancel, the summary is replaced by the cancel text, but the report is still
+        ' offered.
+        If cancelClicked Then
+            foldersText = YSUtil_GetHelpForControl(m_langStrings, 98)
+        Else
+            line1 = ""
+
+            If indexType = 0 Then
+                line1 = YSUtil_GetHelpForControl(m_langStrings, 112)
+            ElseIf indexType = 1 Then
+                line1 = YSUtil_GetHelpForControl(m_langStrings, 113)
+            ElseIf indexType = 2 Then
+                line1 = YSUtil_GetHelpForControl(m_langStrings, 114)
+            ElseIf indexType = 3 Then
+                line1 = YSUtil_GetHelpForControl(m_langStrings, 122)
+            ElseIf indexType = 4 Then
+                line1 = YSUtil_GetHelpForControl(m_langStrings, 123)
+            ElseIf indexType = 5 Then
+                line1 = YSUtil_GetHelpForControl(m_langStrings, 124)
+            ElseIf indexType = 6 Then
+                line1 = YSUtil_GetHelpForControl(m_langStrings, 125)
+            ElseIf indexType = 7 Then
+                line1 = YSUtil_GetHelpForControl(m_langStrings, 126)
+            End If
+
+            If moveToFolder Is Nothing Then
+                foldersText = YSUtil_GetHelpForControl(m_langStrings, 115)
+            Else
+                foldersText = YSUtil_GetHelpForControl(m_langStrings, 116)
+            End If
+
+            foldersText = foldersText & duplicatesCount & YSUtil_GetHelpForControl(m_langStrings, 117) & line1
+
+            ' Plural suffixes are added only for counts above one. A single folder ends the
+            ' sentence with a plain period.
+            If duplicatesCount > 1 Then
+                foldersText = foldersText & YSUtil_GetHelpForControl(m_langStrings, 120)
+            End If
+
+            em = 46
+
+            ' In across mode the reported folder count is the size of the across list, not the
+            ' selected list.
+            If indexType = 7 Then
+                foldersCount = m_duplicatesAcrossFolderList.Count
+            Else
+                foldersCount = folders.Count
+            End If
+
+            foldersText = foldersText & YSUtil_GetHelpForControl(m_langStrings, 118) & foldersCount & YSUtil_GetHelpForControl(m_langStrings, 119)
+            em = 48
+
+            If foldersCount > 1 Then
+                foldersText = foldersText & YSUtil_GetHelpForControl(m_langStrings, 121)
+            Else
+                foldersText = foldersText & "."
+            End If
+
+        End If
+        ' The summary stays on the tab's label after the message box closes.
+        localizedFolderName.Text = foldersText
+        msgText = foldersText & vbCrLf & "Would you like to see a report showing the differences?"
+        ans = MsgBox(msgText, MsgBoxStyle.YesNo, "Eliminate Duplicates")
+
+        If ans = MsgBoxResult.Yes Then
+
+            ' The path is quoted so that ShellExecute opens it as one file even if the app data
+            ' folder contains spaces. The final 1 is the normal-window show command.
+            shellCommand = """" & YSUtil_GetAppDataFolder(False) & "Eliminate Duplicates Report.txt" & """"
+
+            ShellExecute(0, "open", shellCommand, "", "", 1)
+
+        End If
+
+        folders = Nothing
+
+        engine = Nothing
+        Exit Sub
+
+ErrHandler:
+        nextLine = "Error occurred at line " & em & ".  Reason: " & Err.Description
+
+        YSUtil_MsgBox(nextLine, 0, m_section & ".DeleteDuplicates")
+
+        Err.Clear()
+    End Sub
+
+    Private Sub MarkItemUnread(ByRef item As Object)
+        ' Errors are ignored so that item types without an Unread property do not stop the delete
+        ' or move.
+        On Error Resume Next
+
+        item.Unread = False
+    End Sub
+
+    Private Sub DeleteItem(ByRef item As Object, Optional ByRef moveToFolder As Outlook.MAPIFolder = Nothing)
+        ' In trial mode the count is raised before each item is removed. Reaching the limit only
+        ' sets m_trialLimitReached, and this item is still deleted or moved. Other errors are
+        ' shown and processing continues.
+        If m_isInTrial Then
+            Try
+                m_activation.IncrementTrialCount("Eliminate Duplicates", m_section, m_addInId)
+            Catch ex As CTrialException
+                m_trialLimitReached = True
+            Catch ex As Exception
+                YSUtil_MsgBox("Error Occurred.  Reason: " & ex.Message, MsgBoxResult.Ok, m_section & ".ExportVCard")
+            End Try
+        End If
+
+        MarkItemUnread(item)
+
+        If moveToFolder Is Nothing Then
+            item.Delete()
+        Else
+            item.Move(moveToFolder)
+        End If
+
+        ' item is passed ByRef, so this also clears the caller's reference.
+        item = Nothing
+    End Sub
+
+
+    ''' <summary>
+    ''' A separator is added only when a key already exists. For example, "" plus "[Subject]" gives
+    ''' "[Subject]", and then adding "[Start]" gives "[Subject], [Start]".
+    ''' </summary>
+    Private Function SmartAppendSortField(ByRef bodyString As String, ByRef fieldString As String) As String
+        Dim sortString As String
+
+        sortString = ""
+        If bodyString <> "" Then
+            sortString = bodyString & ", "
+        End If
+        sortString = sortString & fieldString
+        SmartAppendSortField = sortString
+    End Function
+
+    'Make sort string from body checked fields
+    Private Function MakeContactSortString() As String
+        Dim sortString As String
+
+
+        sortString = ""
+
+        If m_options(1, 2) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[CompanyName]")
+        End If
+
+        If m_options(1, 11) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[LastName]")
+        End If
+
+        If m_options(1, 1) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[FirstName]")
+        End If
+
+        If m_options(1, 12) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[FileAs]")
+        End If
+
+        If m_options(1, 8) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Email1Address]")
+        End If
+
+        If m_options(1, 8) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Email2Address]")
+        End If
+
+        If m_options(1, 8) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Email3Address]")
+        End If
+
+        MakeContactSortString = sortString
+    End Function
+
+
+    'Make sort string from body checked fields
+    Private Function MakeEmailSortString() As String
+        Dim sortString As String
+
+        sortString = ""
+
+        If m_options(0, 1) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Subject]")
+        End If
+
+        If m_options(0, 7) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[ReceivedTime]")
+        End If
+
+        If m_options(0, 4) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[SenderName]")
+        End If
+
+        If m_options(0, 5) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Importance]")
+        End If
+
+        If m_options(0, 6) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[SentOn]")
+        End If
+
+        If m_options(0, 8) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[To]")
+        End If
+
+        If m_options(0, 2) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Body]")
+        End If
+
+        MakeEmailSortString = sortString
+    End Function
+
+    'Make sort string from body checked fields
+    Private Function MakeApptSortString() As String
+        Dim sortString As String
+
+        sortString = ""
+
+        If m_options(2, 1) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Subject]")
+        End If
+
+        If m_options(2, 3) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Start]")
+        End If
+
+        If m_options(2, 4) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[End]")
+        End If
+
+        If m_options(2, 8) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[RequiredAttendees]")
+        End If
+
+        If m_options(2, 2) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Location]")
+        End If
+
+        If m_options(2, 5) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[body]")
+        End If
+
+        MakeApptSortString = sortString
+    End Function
+
+    'Make sort string from body checked fields
+    Private Function MakeTaskSortString() As String
+        Dim sortString As String
+
+        sortString = ""
+
+        If m_options(3, 1) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Subject]")
+        End If
+
+        If m_options(3, 2) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[DueDate]")
+        End If
+
+        If m_options(3, 3) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[StartDate]")
+        End If
+
+        If m_options(3, 4) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Status]")
+        End If
+
+        If m_options(3, 5) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Importance]")
+        End If
+
+        If m_options(3, 6) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[PercentComplete]")
+        End If
+        If m_options(3, 7) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Owner]")
+        End If
+
+        If m_options(3, 8) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Body]")
+        End If
+
+
+        MakeTaskSortString = sortString
+    End Function
+
+    'Make sort string from body checked fields
+    Private Function MakeNoteSortString() As String
+        Dim sortString As String
+
+        sortString = ""
+
+        If m_options(4, 1) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Subject]")
+        End If
+
+        If m_options(4, 2) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Color]")
+        End If
+
+        If m_options(4, 3) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Body]")
+        End If
+
+        MakeNoteSortString = sortString
+    End Function
+
+    'Make sort string from body checked fields
+    Private Function MakeJournalSortString() As String
+        Dim sortString As String
+
+        sortString = ""
+
+        If m_options(5, 1) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Subject]")
+        End If
+
+        If m_options(5, 2) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Body]")
+        End If
+
+        If m_options(5, 5) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Start]")
+        End If
+
+        If m_options(5, 6) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[End]")
+        End If
+
+        If m_options(5, 7) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[ContactNames]")
+        End If
+
+        MakeJournalSortString = sortString
+    End Function
+
+    'Make sort string from body checked fields
+    Private Function MakePostSortString() As String
+        Dim sortString As String
+
+        sortString = ""
+
+        If m_options(6, 1) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Subject]")
+        End If
+
+        If m_options(6, 7) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[ReceivedTime]")
+        End If
+
+        If m_options(6, 4) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[SenderName]")
+        End If
+
+        If m_options(6, 5) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Importance]")
+        End If
+
+        If m_options(6, 6) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[SentOn]")
+        End If
+
+        If m_options(6, 2) = "True" Then
+            sortString = SmartAppendSortField(sortString, "[Body]")
+        End If
+
+        MakePostSortString = sortString
+    End Function
+
+End Class
