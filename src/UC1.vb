@@ -178,5 +178,12 @@ Imports ElnetoRegistration
     ByVal nShowCmd As Integer _
     ) As Integer
 
+    Public Sub New()
+        InitializeComponent()
+        ReDim m_options(m_totalIndex - 1, 12)
+        ReDim m_duplicatesFolderList(m_totalIndex - 1)
+        ReDim m_moveToFolderList(m_totalIndex - 1)
+    End Sub
+
 #End Region
 End Class
