@@ -39,8 +39,7 @@ Public Class Driver
     Public Sub Open(Optional ByVal enable As Boolean = True)
         If Host IsNot Nothing Then Host.Dispose()
         Host = New HostForm(MailboxPath, enable)
-        Host.Show()
-        Application.DoEvents()
+        Answering(AddressOf Host.Show)
     End Sub
 
     Public ReadOnly Property Page As DupElimProp.UC1
@@ -66,11 +65,16 @@ Public Class Driver
         Raise(Find(Of Control)(name), "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0))
     End Sub
 
-    ''' <summary>
-    ''' Presses a button of the page; each modal window that opens meanwhile gets the next answer
-    ''' (one left over is closed with Cancel).
-    ''' </summary>
+    ''' <summary>Presses a button of the page, answering the windows that open meanwhile.</summary>
     Public Sub Press(ByVal name As String, ParamArray answers As Action(Of Form)())
+        Answering(AddressOf Find(Of Button)(name).PerformClick, answers)
+    End Sub
+
+    ''' <summary>
+    ''' Runs the action; each modal window that opens meanwhile gets the next answer (one left
+    ''' over is closed with Cancel).
+    ''' </summary>
+    Public Sub Answering(ByVal action As Action, ParamArray answers As Action(Of Form)())
         Dim pending As New Queue(Of Action(Of Form))(answers)
         Dim answered As New HashSet(Of Form)
         Using timer As New Timer With {.Interval = 20}
@@ -88,7 +92,8 @@ Public Class Driver
                     Next
                 End Sub
             timer.Start()
-            Find(Of Button)(name).PerformClick()
+            action()
+            Application.DoEvents()
         End Using
         Assert.Empty(pending)
     End Sub

@@ -1,5 +1,6 @@
 Imports ElnetoShared
 
+''' <summary>Jobs 1-3: the page opens in its host, shows the installed products' tabs and hot help.</summary>
 Public Class StartTests
 
     <Fact>
@@ -15,6 +16,48 @@ Public Class StartTests
             Assert.True(d.Find(Of CheckBox)("chkEmailAddress").Checked)
             Assert.Equal("7", d.Find(Of TextBox)("txtMaxDuplicatesEx").Text)
             Assert.False(d.Page.Dirty)
+            Assert.False(d.Host.ApplyButton.Enabled)
+        End Using
+    End Sub
+
+    Private Shared Function VisibleTabs(ByVal d As Driver) As Integer()
+        Return Enumerable.Range(0, 9).Where(Function(i) d.Tabs().TabPages(i).TabVisible).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub ShowsTheTabsOfTheInstalledProducts()
+        Using d As New Driver()
+            Assert.Equal({0, 1, 2, 3, 4, 5, 6, 7, 8}, VisibleTabs(d))
+            Assert.Equal(0, d.Tabs().SelectedIndex)
+
+            d.Host.Engine.Answers.Remove("DupElim/DuplicateEliminatorBundle")
+            d.Host.Engine.Answers("DupElim/DuplicateEliminatorEmails") = "True"
+            d.Host.Engine.Answers("DupElim/DuplicateEliminatorTasks") = "True"
+            d.Page.Enabled = True
+            Assert.Equal({0, 3, 8}, VisibleTabs(d))
+            Assert.Equal(3, d.Tabs().SelectedIndex)
+
+            d.Page.Enabled = False
+            Assert.Equal({8}, VisibleTabs(d))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PointingSendsHotHelpUntilReset()
+        Using d As New Driver()
+            d.Point("chkSubject")
+            Assert.Equal("Compare the subjects.", d.Host.HotHelp.Text)
+            d.Point("cmdChooseFolder2")
+            Assert.Equal("Choose one folder to scan.", d.Host.HotHelp.Text)
+            Driver.Raise(d.Find(Of GroupBox)("frmDataToCompare3"), "OnEnter", EventArgs.Empty)
+            Assert.Equal("Data To Compare: two items are duplicates when every ticked field matches.", d.Host.HotHelp.Text)
+
+            d.Host.HotHelp.Text = ""
+            Driver.Raise(d.Find(Of GroupBox)("frmDataToCompare1"), "OnEnter", EventArgs.Empty)
+            Assert.Equal("", d.Host.HotHelp.Text)
+            Assert.Equal("ok", d.Page.SendPropMessage("ResetHelpText", ""))
+            Driver.Raise(d.Find(Of GroupBox)("frmDataToCompare1"), "OnEnter", EventArgs.Empty)
+            Assert.Equal("Data To Compare: two items are duplicates when every ticked field matches.", d.Host.HotHelp.Text)
         End Using
     End Sub
 End Class
