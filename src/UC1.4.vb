@@ -264,6 +264,7 @@ Partial Public Class UC1
         SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorAcross", "IncludeImportance", m_options(7, 5))
         SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorAcross", "IncludeSentTime", m_options(7, 6))
         SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorAcross", "IncludeReceivedTime", m_options(7, 7))
+        SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorAcross", "IncludeRecipientsName", m_options(7, 8))
 
         ' The dirty flag is cleared only after every write has succeeded. After a failure it stays
         ' set, so the page still counts as changed.

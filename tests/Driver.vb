@@ -52,6 +52,16 @@ Public Class Driver
         Return CType(Page.Controls.Find(name, True).Single(), T)
     End Function
 
+    ''' <summary>Every control of that type on the page, hidden tabs included.</summary>
+    Public Function All(Of T As Control)(Optional ByVal parent As Control = Nothing) As List(Of T)
+        Dim found As New List(Of T)
+        For Each child As Control In If(parent, Page).Controls
+            If TypeOf child Is T Then found.Add(CType(child, T))
+            found.AddRange(All(Of T)(child))
+        Next
+        Return found
+    End Function
+
     Public Function Tabs() As C1.Win.C1Command.C1DockingTab
         Return Find(Of C1.Win.C1Command.C1DockingTab)("vsIndexTab1")
     End Function
@@ -61,8 +71,25 @@ Public Class Driver
         GetType(Control).GetMethod(handler, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(target, New Object() {args})
     End Sub
 
+    ''' <summary>Leaves a text box: raises its Validating and tells whether it was refused.</summary>
+    Public Function Leave(ByVal name As String) As Boolean
+        Dim args As New ComponentModel.CancelEventArgs()
+        Answering(Sub() Raise(Find(Of Control)(name), "OnValidating", args))
+        Return args.Cancel
+    End Function
+
+    ''' <summary>Clicks a control of the page as the user does.</summary>
+    Public Sub Click(ByVal name As String)
+        Raise(Find(Of Control)(name), "OnClick", EventArgs.Empty)
+    End Sub
+
     Public Sub Point(ByVal name As String)
         Raise(Find(Of Control)(name), "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 1, 1, 0))
+    End Sub
+
+    ''' <summary>Presses the host's Apply button.</summary>
+    Public Sub Apply()
+        Answering(AddressOf Host.ApplyButton.PerformClick)
     End Sub
 
     ''' <summary>Presses a button of the page, answering the windows that open meanwhile.</summary>
@@ -99,7 +126,7 @@ Public Class Driver
     End Sub
 
     ''' <summary>Answers a window by pressing its button with that text.</summary>
-    Public Shared Function Click(ByVal buttonText As String) As Action(Of Form)
+    Public Shared Function Reply(ByVal buttonText As String) As Action(Of Form)
         Return Sub(dialog) dialog.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = buttonText).PerformClick()
     End Function
 
@@ -115,7 +142,7 @@ Public Class Driver
                            list.SelectedIndex = i
                        End If
                    Next
-                   Click("OK")(dialog)
+                   Reply("OK")(dialog)
                End Sub
     End Function
 
