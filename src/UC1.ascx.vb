@@ -100,7 +100,7 @@ Partial Public Class UC1
 						End If
 					End If
 					
-					If isDuplicate = False Then
+					If dtNewer <> dtExisting And dtNewer <> CDate("1/1/4501") And dtExisting <> CDate("1/1/4501") Then
 						'They are not exactly the same, test to see if they are close enough to the desired tolerance level
 						lastLineNumber = 116
 						secondsOffset = Math.Abs(DateDiff(DateInterval.Second, dtNewer, dtExisting))
