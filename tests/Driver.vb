@@ -127,7 +127,10 @@ Public Class Driver
 
     ''' <summary>Answers a window by pressing its button with that text.</summary>
     Public Shared Function Reply(ByVal buttonText As String) As Action(Of Form)
-        Return Sub(dialog) dialog.Controls.OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = buttonText).PerformClick()
+        Return Sub(dialog)
+                   Dim button As Button = dialog.Controls.OfType(Of Button)().FirstOrDefault(Function(b) b.Text.Replace("&", "") = buttonText)
+                   If button Is Nothing Then dialog.DialogResult = DialogResult.Abort Else button.PerformClick()
+               End Sub
     End Function
 
     ''' <summary>Answers a folder picker: selects (or ticks) the folders with these names, then OK.</summary>
