@@ -77,4 +77,23 @@ Public Class SettingsTests
             Assert.Equal("0", d.Find(Of TextBox)("txtCompareWithinSeconds").Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AFailedWriteShowsItsMessageAndStaysDirty()
+        Using d As New Driver()
+            Dim tasksKey As String = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), ".mono", "registry", "CurrentUser", "software",
+                                                     "vb and vba program settings", CYSUtil.YSUtil_GetAppTitle().ToLower(), "duplicateeliminatortasks")
+            IO.Directory.CreateDirectory(IO.Path.GetDirectoryName(tasksKey))
+            IO.File.WriteAllText(tasksKey, "")
+            Try
+                d.Click("chkTaskOwner")
+                d.Apply()
+                Assert.StartsWith("DupElim.Apply: Error occurred saving settings.  Reason: ", d.Seen.Single())
+                Assert.True(d.Page.Dirty)
+                Assert.True(d.Host.ApplyButton.Enabled)
+            Finally
+                IO.File.Delete(tasksKey)
+            End Try
+        End Using
+    End Sub
 End Class
