@@ -42,7 +42,7 @@ Public Class HostForm
     Public ReadOnly Property OutlookApplication As Outlook.Application
     Public ReadOnly Property Engine As Engine
 
-    Public Sub New(ByVal mailboxPath As String, Optional ByVal enable As Boolean = True)
+    Public Sub New(ByVal mailboxPath As String)
         OutlookApplication = New Outlook.Application(mailboxPath)
         Engine = New Engine(OutlookApplication)
         Text = "Eliminate Duplicates"
@@ -55,7 +55,7 @@ Public Class HostForm
         Controls.Add(bar)
         AddHandler ApplyButton.Click, AddressOf ApplyButton_Click
         Page.SetHost(Me)
-        Page.Enabled = enable
+        Page.Enabled = True
     End Sub
 
     Private Sub ApplyButton_Click(ByVal sender As Object, ByVal e As EventArgs)

@@ -17,11 +17,11 @@ Public Class Driver
     ''' <summary>Caption and text of each modal window answered, in order.</summary>
     Public ReadOnly Seen As New List(Of String)
 
-    Public Shared ReadOnly Sections As String() = {"DupElim", "DuplicateEliminatorEmails", "DuplicateEliminatorContacts",
+    Private Shared ReadOnly Sections As String() = {"DupElim", "DuplicateEliminatorEmails", "DuplicateEliminatorContacts",
         "DuplicateEliminatorAppointments", "DuplicateEliminatorTasks", "DuplicateEliminatorNotes", "DuplicateEliminatorJournals",
         "DuplicateEliminatorPosts", "DuplicateEliminatorAcross", CYSUtil.YSUtil_GetAppTitle()}
 
-    Public Sub New(Optional ByVal mailbox As String = "<Stores/>", Optional ByVal enable As Boolean = True)
+    Public Sub New(Optional ByVal mailbox As String = "<Stores/>")
         For Each section As String In Sections
             Try
                 DeleteSetting(CYSUtil.YSUtil_GetAppTitle(), section)
@@ -32,13 +32,13 @@ Public Class Driver
             File.Delete(report)
         Next
         File.WriteAllText(MailboxPath, mailbox)
-        Open(enable)
+        Open()
     End Sub
 
     ''' <summary>Closes the page and opens a new one, as the host does.</summary>
-    Public Sub Open(Optional ByVal enable As Boolean = True)
+    Public Sub Open()
         If Host IsNot Nothing Then Host.Dispose()
-        Host = New HostForm(MailboxPath, enable)
+        Host = New HostForm(MailboxPath)
         Answering(AddressOf Host.Show)
     End Sub
 
