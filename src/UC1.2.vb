@@ -756,9 +756,8 @@ EventExitSub:
         RefreshErrorState()
 
         errLoc = 18
-        ' Both flags are reset only when every earlier step succeeds. If a step fails, the handler
-        ' exits with m_initializing still True, and later edits will not mark the settings
-        ' unsaved.
+        ' Both flags are reset when every earlier step succeeds. If a step fails, the handler
+        ' resets m_initializing too, so later edits still mark the settings unsaved.
         m_initializing = False
         ' The settings are cleared to saved after loading, so the host sees no unsaved changes
         ' until the user edits something.
@@ -767,6 +766,7 @@ EventExitSub:
         Exit Sub
 ErrHandler:
         YSUtil_MsgBox("Error occurred at line " & CStr(errLoc) & ".  Reason: " & Err.Description, MsgBoxResult.Ok, "DupElim.UserControl_Show")
+        m_initializing = False
         Err.Clear()
     End Sub
 	

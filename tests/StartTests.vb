@@ -60,4 +60,20 @@ Public Class StartTests
             Assert.Equal("Data To Compare: two items are duplicates when every ticked field matches.", d.Host.HotHelp.Text)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub EditsCountAfterALoadThatFails()
+        Dim lang As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "DupElim.lang")
+        IO.File.Move(lang, lang & ".away")
+        Try
+            Using d As New Driver()
+                Assert.StartsWith("DupElim.UserControl_Show: Error occurred at line 10.", d.Seen.Single())
+                d.Click("chkNoteColor")
+                Assert.True(d.Page.Dirty)
+                Assert.True(d.Host.ApplyButton.Enabled)
+            End Using
+        Finally
+            IO.File.Move(lang & ".away", lang)
+        End Try
+    End Sub
 End Class
