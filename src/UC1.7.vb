@@ -432,6 +432,9 @@ ErrHandler:
         nextLine = "Error occurred at line " & em & ".  Reason: " & Err.Description
 
         YSUtil_MsgBox(nextLine, 0, m_section & ".DeleteDuplicates")
+        ' The button gets back its text and is enabled again, as at the end of a run.
+        deleteButton.Text = YSUtil_GetHelpForControl(m_langStrings, 97)
+        deleteButton.Enabled = True
 
         Err.Clear()
     End Sub

@@ -341,7 +341,8 @@ Hell:
         On Error GoTo ehDup
 
         procSection = 28
-        progBar.Value = progBar.Minimum
+        ' progBar is still Nothing when the demo limit or a missing folder skipped the loop.
+        If Not progBar Is Nothing Then progBar.Value = progBar.Minimum
 
         ' nRet gets the count only here. An error inside the loop reaches ehDup with nRet still 0.
         nRet = cntEliminated

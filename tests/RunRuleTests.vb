@@ -5,7 +5,7 @@ Public Class RunRuleTests
 
     Private Const TrialNote As String = "Eliminate Duplicates: Note: The trial mode will only remove 100 duplicates."
 
-    Private Shared Function Notes(ByVal count As Integer) As String
+    Friend Shared Function Notes(ByVal count As Integer) As String
         Return EliminateTests.Store("<Folder EntryID='F7' Name='Notes' DefaultItemType='5'>" &
             String.Concat(Enumerable.Repeat("<NoteItem Subject='Idea' Body='Same' Color='3'/>", count)) & "</Folder>")
     End Function
@@ -89,6 +89,32 @@ Public Class RunRuleTests
             Assert.Equal({"Trial Limit Reached: The trial limit has been reached. The trial removes at most " & vbCrLf & vbCrLf &
                           " duplicates. Purchase the full version to remove more."}, d.Seen)
             Assert.Equal(3, EliminateTests.Left(d, "Notes").Length)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AnErrorDuringTheRunFreesTheButton()
+        Using d As New Driver(Notes(2))
+            SaveSetting(CYSUtil.YSUtil_GetAppTitle(), "DupElim", "MaxDuplicates", "many")
+            SaveSetting(CYSUtil.YSUtil_GetAppTitle(), "DuplicateEliminatorNotes", "MoveToFolderEntryId", "F7")
+            SaveSetting(CYSUtil.YSUtil_GetAppTitle(), "DuplicateEliminatorNotes", "MoveToFolderStoreId", "S1")
+            d.Open()
+            d.Tabs().SelectedIndex = 4
+            d.Press("cmdDelete5", Driver.Reply("OK"), Driver.Reply("OK"))
+            Assert.Contains(".DeleteDuplicates: Error occurred at line 30.", d.Seen.Last())
+            Assert.True(d.Find(Of Button)("cmdDelete5").Enabled)
+            Assert.Equal("Remove Now...", d.Find(Of Button)("cmdDelete5").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DemoLimitRefusesWithoutAnError()
+        Using d As New Driver(Notes(2))
+            SaveSetting(CYSUtil.YSUtil_GetAppTitle(), CYSUtil.YSUtil_GetAppTitle(), "WindowPositionSetting", "100")
+            EliminateTests.Run(d, 4, "Notes")
+            Assert.Equal({TrialNote, "Trial Limit Reached: The trial limit has been reached. The trial removes at most 100 duplicates. Purchase the full version to remove more.",
+                          "Eliminate Duplicates: Deleted 0 duplicate note from 1 folder." & vbCrLf & "Would you like to see a report showing the differences?"}, d.Seen)
+            Assert.Equal(2, EliminateTests.Left(d, "Notes").Length)
         End Using
     End Sub
 End Class
