@@ -120,9 +120,9 @@ On Error GoTo ProcError
             GoTo NextCampaign
           End If
 
-          ' The inner bound is the count taken before the loops and is not reduced when items are
-          ' removed.
-          For i = startingLen To 1 Step -1
+          ' The inner bound is the folder's count now, so items removed in an earlier pass are not
+          ' fetched.
+          For i = myDuplicatedItems.Count To 1 Step -1
             intD = 10
             ' Because i counts down, this maps it to 1..Maximum. For startingLen = 50, i = 50
             ' gives 1 and i = 1 gives 50.
@@ -132,6 +132,8 @@ On Error GoTo ProcError
             intD = 12
             olItem = myDuplicatedItems(i)
             intD = 16
+            ' A compare call that fails leaves 0, not the previous item's result.
+            result = 0
 
             If olItem.Class = Outlook.OlItemType.olPostItem Then
               result = PostEliminateDuplicate(olItem, DuplicatedItem, inDemo, moveToFolder, True)
