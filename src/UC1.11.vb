@@ -162,7 +162,7 @@ TaskEliminateDuplicate_Error:
         ElseIf mlii_LastLineNumber < 11 Then
             YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
         Else
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
         TaskEliminateDuplicate = 2
@@ -255,7 +255,7 @@ NoteEliminateDuplicate_Error:
         ElseIf mlii_LastLineNumber < 11 Then
             YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
         Else
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
         NoteEliminateDuplicate = 2

@@ -12,6 +12,21 @@ Public Class EliminateMoreTests
     End Sub
 
     <Fact>
+    Public Sub NotesReportsANoteThatCannotBeRemoved()
+        Using d As New Driver(RunRuleTests.Notes(2))
+            IO.File.Delete(d.MailboxPath)
+            IO.Directory.CreateDirectory(d.MailboxPath)
+            Try
+                EliminateTests.Run(d, 4, "Notes")
+                Assert.StartsWith("DuplicateEliminatorNotes.NoteEliminateDuplicate: Error processing types NoteItem and NoteItem.", d.Seen(1))
+                Assert.EndsWith(" LastLineNumber: 28" & vbCrLf & "Subject: Idea", d.Seen(1))
+            Finally
+                IO.Directory.Delete(d.MailboxPath)
+            End Try
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub JournalsMovesDuplicates()
         Using d As New Driver(EliminateTests.Store("<Folder EntryID='F8' Name='Journal' DefaultItemType='4'>" &
             "<JournalItem Subject='Call' Start='2026-03-01T11:00:00' End='2026-03-01T11:10:00' ContactNames='Ann Lee'/>" &
