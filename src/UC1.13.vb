@@ -179,13 +179,18 @@ Partial Public Class UC1
 ProcError:
         ' Puts the cursor back before the message box so the user is not left with a busy cursor.
         System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+        ' The subject or received time read below may be what failed. The reason is kept, and a
+        ' second failure here skips the message instead of reaching the caller.
+        Dim reason As String = Err.Description
+        On Error GoTo -1
+        On Error Resume Next
         If lineNumber < 10 Then
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lineNumber, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
         Else
             If lineNumber < 11 Then
-                YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lineNumber & vbCrLf & "Subject: " & item.Subject, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
+                YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber & vbCrLf & "Subject: " & item.Subject, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
             Else
-                YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
+                YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
             End If
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)

@@ -207,12 +207,17 @@ Partial Public Class UC1
 		
 UI_ErrorHandler: 
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
+		' The subject or received time read below may be what failed. The reason is kept, and a
+		' second failure here skips the message instead of reaching the caller.
+		Dim reason As String = Err.Description
+		On Error GoTo -1
+		On Error Resume Next
 		If lastLineNumber < 10 Then
-			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
+			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
 		ElseIf lastLineNumber < 11 Then 
-			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
+			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
 		Else
-			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
+			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
 		End If
 		WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
 		' The error is cleared and reported as 2 instead of being raised to the caller.
