@@ -103,6 +103,7 @@ ErrorHandler:
         ErrMsg = "Error occurred.  Reason: " & Err.Description & "; Report Path: " & filePath
         ' m_section supplies the caption prefix, so it should be set before any report is written.
         CYSUtil.YSUtil_MsgBox(ErrMsg, 0, m_section & ".WriteToReport")
+        FileClose(hNewPinFile)
         Err.Clear()
     End Function
 

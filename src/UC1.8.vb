@@ -305,6 +305,7 @@ Partial Public Class UC1
                                 Cursor.Current = Cursors.Default
                                 Dim frm1 As New frmYesNo
                                 retVal = frm1.ShowDialog()
+                                frm1.Dispose()
                                 frm1 = Nothing
 
                                 If (retVal = MsgBoxResult.No) Then
@@ -332,9 +333,9 @@ Hell:
         ' This runs on every exit through this label, demo or not, so the stored counter is
         ' whatever m_demoCount holds.
         SaveSetting(YSUtil_GetAppTitle(), YSUtil_GetAppTitle(), "WindowPositionSetting", CStr(m_demoCount))
+        YSUtil_DestroyComObject(vPrevIndex)
         vPrevIndex = Nothing
-        vPrevIndex = Nothing
-        vCurrIndex = Nothing
+        YSUtil_DestroyComObject(vCurrIndex)
 
         ' The handler is re-armed so that a failure during cleanup still goes to ehDup.
         Err.Clear()

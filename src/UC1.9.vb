@@ -200,8 +200,8 @@ bye_bye:
     ' back on either path.
     SaveSetting(YSUtil_GetAppTitle(), YSUtil_GetAppTitle(), "WindowPositionSetting", m_demoCount)
 
-    olItem = Nothing
-    DuplicatedItem = Nothing
+    YSUtil_DestroyComObject(olItem)
+    YSUtil_DestroyComObject(DuplicatedItem)
 
     Err.Clear()
 
