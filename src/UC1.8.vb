@@ -334,7 +334,6 @@ Hell:
         ' whatever m_demoCount holds.
         SaveSetting(YSUtil_GetAppTitle(), YSUtil_GetAppTitle(), "WindowPositionSetting", CStr(m_demoCount))
         YSUtil_DestroyComObject(vPrevIndex)
-        vPrevIndex = Nothing
         YSUtil_DestroyComObject(vCurrIndex)
 
         ' The handler is re-armed so that a failure during cleanup still goes to ehDup.
