@@ -1,4 +1,0 @@
-Partial Class UC1
-    Inherits System.Windows.Forms.UserControl
-
-End Class
