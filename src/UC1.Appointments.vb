@@ -38,7 +38,7 @@ Partial Public Class UC1
 
         ' The rest runs only when both arguments are appointments; otherwise the mismatch is
         ' logged and 0 is returned.
-        If OutlookTypeName(item) = "AppointmentItem" And TypeName(duplicatedItem) = "AppointmentItem" Then
+        If TypeName(item) = "AppointmentItem" And TypeName(duplicatedItem) = "AppointmentItem" Then
 
             ' Header logged before each mismatch reason so the log shows which pair differed.
             ItemLV = "Comparing appointments: " & vbNewLine & "Start Time: " & duplicatedItem.Start & " Subject: " & duplicatedItem.Subject & vbNewLine & "Start Time: " & item.Start & " Subject: " & item.Subject
@@ -218,8 +218,8 @@ Partial Public Class UC1
 
         Else
             Dim temp As String
-            temp = "Incorrect types passed in: " & CYSUtil.OutlookTypeName _
-                   (item) & " and " & CYSUtil.OutlookTypeName(duplicatedItem)
+            temp = "Incorrect types passed in: " & TypeName _
+                   (item) & " and " & TypeName(duplicatedItem)
             Sendstr = "CompareAppointments"
             WriteToLog(Sendstr, temp)
 
@@ -234,7 +234,7 @@ ErrorHandler:
         If LastLineNumber >= 11 Then
             If LastLineNumber >= 14 Then
 
-                YSUtil_MsgBox("Error processing type " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & LastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Start Date: " & item.Start, , "DuplicateEliminatorAppointments.AppointmentsEliminateDuplicate")
+                YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & LastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Start Date: " & item.Start, , "DuplicateEliminatorAppointments.AppointmentsEliminateDuplicate")
                 ' 26 is set only by the location check, so both raw locations are shown for that
                 ' failure.
                 If LastLineNumber = 26 Then
@@ -242,10 +242,10 @@ ErrorHandler:
                     YSUtil_MsgBox("DuplicatedItem.Location: " & duplicatedItem.Location, MsgBoxResult.Ok, "DuplicateEliminatorAppointments.AppointmentsEliminateDuplicate")
                 End If
             Else
-                YSUtil_MsgBox("Error processing type " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & LastLineNumber & vbCrLf & "Subject: " & item.Subject, , "DuplicateEliminatorAppointments.AppointmentsEliminateDuplicate")
+                YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & LastLineNumber & vbCrLf & "Subject: " & item.Subject, , "DuplicateEliminatorAppointments.AppointmentsEliminateDuplicate")
             End If
         Else
-            YSUtil_MsgBox("Error processing type " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & LastLineNumber, , "DuplicateEliminatorAppointments.AppointmentsEliminateDuplicate")
+            YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & LastLineNumber, , "DuplicateEliminatorAppointments.AppointmentsEliminateDuplicate")
         End If
 
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)

@@ -41,8 +41,8 @@ Partial Public Class UC1
         Dim iLast As Integer       'helps trap errors
 
         '    Make sure only given two contacts.  (Should be called only with that.)
-        If CYSUtil.OutlookTypeName(item) = "ContactItem" And _
-        CYSUtil.OutlookTypeName(duplicatedItem) = "ContactItem" Then
+        If TypeName(item) = "ContactItem" And _
+        TypeName(duplicatedItem) = "ContactItem" Then
 
             bAllSame = True
             ' iLast records how far processing got, and the error handler uses it to pick its
@@ -315,7 +315,7 @@ Partial Public Class UC1
 
         Else
             ' Wrong item types produce only a log entry and a return of 0, with no dialog.
-            WriteToLog("CompareContacts", "Incorrect types passed in: " & CYSUtil.OutlookTypeName(item) & " and " & CYSUtil.OutlookTypeName(duplicatedItem))
+            WriteToLog("CompareContacts", "Incorrect types passed in: " & TypeName(item) & " and " & TypeName(duplicatedItem))
         End If
 
         Return bRet
@@ -326,22 +326,22 @@ EndsHere:
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
         If iLast < 10 Then
-            CYSUtil.YSUtil_MsgBox("Error processing type " & CYSUtil.OutlookTypeName(duplicatedItem) & _
-                " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & _
+            CYSUtil.YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & _
+                " and " & TypeName(item) & ".  Reason: " & Err.Description & _
                 " LastLineNumber: " & iLast, CType(0, MsgBoxResult), "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
         ElseIf iLast < 12 Then
-            CYSUtil.YSUtil_MsgBox("Error processing type " & CYSUtil.OutlookTypeName(duplicatedItem) & _
-                " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & _
+            CYSUtil.YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & _
+                " and " & TypeName(item) & ".  Reason: " & Err.Description & _
                 " LastLineNumber: " & iLast & vbCrLf & "Name: " & item.LastNameAndFirstName, CType(0, MsgBoxResult), "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
         Else
-            CYSUtil.YSUtil_MsgBox("Error processing type " & CYSUtil.OutlookTypeName(duplicatedItem) & _
-                " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & _
+            CYSUtil.YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & _
+                " and " & TypeName(item) & ".  Reason: " & Err.Description & _
                 " LastLineNumber: " & iLast & vbCrLf & "Name: " & item.LastNameAndFirstName & _
                 vbCrLf & "Company Name: " & item.CompanyName, CType(0, MsgBoxResult), "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
         End If
 
-        WriteToReport("Eliminate Duplicates Report.txt", "Error processing type " & CYSUtil.OutlookTypeName(duplicatedItem) & _
-            " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & Err.Description & _
+        WriteToReport("Eliminate Duplicates Report.txt", "Error processing type " & TypeName(duplicatedItem) & _
+            " and " & TypeName(item) & ".  Reason: " & Err.Description & _
             " LastLineNumber: " & iLast & vbCrLf & "Name: " & item.LastNameAndFirstName, True)
         ' Every caught error also writes two lines to the report file: the failing pair, then the
         ' repair hint.

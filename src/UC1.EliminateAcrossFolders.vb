@@ -216,14 +216,14 @@ Exit Function
 ProcError:
     Cursor.Current = Cursors.Default
     If Not DuplicatedItem Is Nothing Then
-      YSUtil_MsgBox("Error processing types " & OutlookTypeName(DuplicatedItem) & " and " & OutlookTypeName(olItem) & " at line " & intD & ".  Reason: " &
+      YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & " at line " & intD & ".  Reason: " &
           Err.Description & vbCrLf & "Subject: " & DuplicatedItem.Subject, vbOKOnly, Globals_Renamed.m_section & ".EliminateDuplicatesAcrossFolders")
     Else
       If Not olItem Is Nothing Then
-        YSUtil_MsgBox("Error processing types " & OutlookTypeName(DuplicatedItem) & " and " & OutlookTypeName(olItem) & ".  Reason: " &
+        YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & ".  Reason: " &
           Err.Description & " LastLineNumber: " & intD & vbCrLf & "Subject: " & olItem.Subject, vbOKOnly, Globals_Renamed.m_section & ".EliminateDuplicatesAcrossFolders")
       Else
-        YSUtil_MsgBox("Error processing types " & OutlookTypeName(DuplicatedItem) & " and " & OutlookTypeName(olItem) & ".  Reason: " &
+        YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & ".  Reason: " &
            Err.Description & " LastLineNumber: " & intD, vbOKOnly, Globals_Renamed.m_section & ".EliminateDuplicatesAcrossFolders")
       End If
     End If

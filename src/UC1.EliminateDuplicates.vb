@@ -266,9 +266,9 @@ Partial Public Class UC1
                     End If
                     ' Report items are only noted in the report. No pair routine is chosen for
                     ' them by type.
-                    If (OutlookTypeName(vPrevIndex) = "ReportItem") Then
+                    If (TypeName(vPrevIndex) = "ReportItem") Then
                         WriteToReport("Eliminate Duplicates Report.txt", "Report Item   Subject: " & vPrevIndex.Subject, True)
-                        WriteToReport("Eliminate Duplicates Report.txt", "We do not handle items of type " & OutlookTypeName(vPrevIndex), True)
+                        WriteToReport("Eliminate Duplicates Report.txt", "We do not handle items of type " & TypeName(vPrevIndex), True)
                     End If
 
                     ' A result of 1 counts as an elimination. A result of 2 feeds the confirmation
@@ -357,19 +357,19 @@ ehDup:
 
         Cursor.Current = Cursors.Default
         If (Not (vCurrIndex) Is Nothing) Then
-            strMsg = "Error processing types " & OutlookTypeName(vCurrIndex) & " and " & OutlookTypeName(vPrevIndex) & _
+            strMsg = "Error processing types " & TypeName(vCurrIndex) & " and " & TypeName(vPrevIndex) & _
                      " at line " & CStr(procSection) & ".  Reason: " & Err.Description & _
                      vbCrLf & "Subject: " & vCurrIndex.Subject
             retVal = 0
             YSUtil_MsgBox(strMsg, retVal, Globals_Renamed.m_section & ".EliminateDuplicates")
         ElseIf (Not (vPrevIndex) Is Nothing) Then
-            strMsg = "Error processing types " & OutlookTypeName(vCurrIndex) & " and " & OutlookTypeName(vPrevIndex) & _
+            strMsg = "Error processing types " & TypeName(vCurrIndex) & " and " & TypeName(vPrevIndex) & _
                      ".  Reason: " & Err.Description & " LastLineNumber: " & CStr(procSection) & _
                      vbCrLf & "Subject: " & vPrevIndex.Subject
             retVal = 0
             YSUtil_MsgBox(strMsg, retVal, Globals_Renamed.m_section & ".EliminateDuplicates")
         Else
-            strMsg = "Error processing types " & OutlookTypeName(vCurrIndex) & " and " & OutlookTypeName(vPrevIndex) & _
+            strMsg = "Error processing types " & TypeName(vCurrIndex) & " and " & TypeName(vPrevIndex) & _
                      ".  Reason: " & Err.Description & " LastLineNumber: " & CStr(procSection)
             retVal = 0
             YSUtil_MsgBox(strMsg, retVal, Globals_Renamed.m_section & ".EliminateDuplicates")

@@ -44,13 +44,13 @@ Partial Public Class UC1
 		End If
 		
 		'Make sure these are emails worth processing
-		If CYSUtil.OutlookTypeName(item) = "MailItem" Or CYSUtil.OutlookTypeName(item) = "PostItem" Or CYSUtil.OutlookTypeName(item) = "MeetingItem" Then
+		If TypeName(item) = "MailItem" Or TypeName(item) = "PostItem" Or TypeName(item) = "MeetingItem" Then
 			canProcess = True
 		End If
 		
 		If canProcess Then
 			canProcess = False
-			If CYSUtil.OutlookTypeName(duplicatedItem) = "MailItem" Or CYSUtil.OutlookTypeName(duplicatedItem) = "PostItem" Or CYSUtil.OutlookTypeName(duplicatedItem) = "MeetingItem" Then
+			If TypeName(duplicatedItem) = "MailItem" Or TypeName(duplicatedItem) = "PostItem" Or TypeName(duplicatedItem) = "MeetingItem" Then
 				canProcess = True
 			End If
 		End If
@@ -154,7 +154,7 @@ Partial Public Class UC1
 				If (m_options(optionsIndex, 8) = "True") Then
 					' To is read only when both items are MailItem, so Post and Meeting items
 					' always pass this check.
-					If CYSUtil.OutlookTypeName(duplicatedItem) = "MailItem" And CYSUtil.OutlookTypeName(item) = "MailItem" Then
+					If TypeName(duplicatedItem) = "MailItem" And TypeName(item) = "MailItem" Then
 						If item.To <> duplicatedItem.To Then
 							WriteToLog("CompareEmail", sReportMsg)
 							WriteToLog("CompareEmail", "Recipients are different")
@@ -200,7 +200,7 @@ Partial Public Class UC1
 				Return 1
 			End If
 		Else
-			WriteToLog("CompareEmail", "Incorrect types passed in: " & CYSUtil.OutlookTypeName(item) & " and " & CYSUtil.OutlookTypeName(duplicatedItem))
+			WriteToLog("CompareEmail", "Incorrect types passed in: " & TypeName(item) & " and " & TypeName(duplicatedItem))
 		End If
 		
 		Exit Function
@@ -213,11 +213,11 @@ UI_ErrorHandler:
 		On Error GoTo -1
 		On Error Resume Next
 		If lastLineNumber < 10 Then
-			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
+			CYSUtil.YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
 		ElseIf lastLineNumber < 11 Then 
-			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
+			CYSUtil.YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
 		Else
-			CYSUtil.YSUtil_MsgBox("Error processing types " & CYSUtil.OutlookTypeName(duplicatedItem) & " and " & CYSUtil.OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
+			CYSUtil.YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, 0, "DuplicateEliminatorEmails.EmailEliminateDuplicate")
 		End If
 		WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
 		' The error is cleared and reported as 2 instead of being raised to the caller.

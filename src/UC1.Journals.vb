@@ -36,8 +36,8 @@ Partial Public Class UC1
       On Error GoTo ErrHandler
       ' Both arguments are late-bound, so the type check guards every JournalItem member used
       ' below. On a mismatch the function only logs and returns 0.
-      If (ElnetoShared.CYSUtil.OutlookTypeName(item) = "JournalItem" And _
-        ElnetoShared.CYSUtil.OutlookTypeName(duplicatedItem) = "JournalItem") Then
+      If (TypeName(item) = "JournalItem" And _
+        TypeName(duplicatedItem) = "JournalItem") Then
         logMsg = "Comparing Journals: " & vbCrLf &
                  "Subject: " & duplicatedItem.Subject & vbCrLf &
                  "Subject: " & item.Subject
@@ -150,8 +150,8 @@ Partial Public Class UC1
         End If
 
       Else
-        WriteToLog("CompareJournal", "Incorrect types passed in: " & ElnetoShared.CYSUtil.OutlookTypeName(item) _
-                    & " and " & ElnetoShared.CYSUtil.OutlookTypeName(duplicatedItem))
+        WriteToLog("CompareJournal", "Incorrect types passed in: " & TypeName(item) _
+                    & " and " & TypeName(duplicatedItem))
       End If
 
       ' Reaching here without an assignment returns the Integer default 0, meaning not a
@@ -163,21 +163,21 @@ ErrHandler:
       System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
       If lineNum >= 10 Then
         If lineNum >= 11 Then
-          ElnetoShared.CYSUtil.YSUtil_MsgBox("Error processing types " & ElnetoShared.CYSUtil.OutlookTypeName(duplicatedItem) & " and " _
-                        & ElnetoShared.CYSUtil.OutlookTypeName(item) & ".  Reason: " _
+          ElnetoShared.CYSUtil.YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " _
+                        & TypeName(item) & ".  Reason: " _
                        & Err.Description & " LastLineNumber: " & lineNum & vbCrLf _
                        & "Subject: " & item.Subject & vbCrLf & "Start: " & item.Start,
                        0, Globals_Renamed.m_section & ".JournalEliminateDuplicate")
         Else
-          ElnetoShared.CYSUtil.YSUtil_MsgBox("Error processing types " & ElnetoShared.CYSUtil.OutlookTypeName(duplicatedItem) & " and " _
-                        & ElnetoShared.CYSUtil.OutlookTypeName(item) & ".  Reason: " _
+          ElnetoShared.CYSUtil.YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " _
+                        & TypeName(item) & ".  Reason: " _
                         & Err.Description & " LastLineNumber: " & lineNum & vbCrLf _
                         & "Subject: " & item.Subject,
                         0, Globals_Renamed.m_section & ".JournalEliminateDuplicate")
         End If
       Else
-        ElnetoShared.CYSUtil.YSUtil_MsgBox("Error processing types " & ElnetoShared.CYSUtil.OutlookTypeName(duplicatedItem) & " and " _
-                      & ElnetoShared.CYSUtil.OutlookTypeName(item) & ".  Reason: " _
+        ElnetoShared.CYSUtil.YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " _
+                      & TypeName(item) & ".  Reason: " _
                       & Err.Description & " LastLineNumber: " & lineNum,
                       0, Globals_Renamed.m_section & ".JournalEliminateDuplicate")
       End If

@@ -40,14 +40,14 @@ Partial Public Class UC1
         ' the subject, and from 11 on it also adds the received time.
         lineNumber = 10
         Dim identicalFlag As Boolean = False
-        If OutlookTypeName(item) = "PostItem" Or OutlookTypeName(item) = "MailItem" Then
+        If TypeName(item) = "PostItem" Or TypeName(item) = "MailItem" Then
             identicalFlag = True
         End If
 
         If identicalFlag Then
 
             identicalFlag = False
-            If OutlookTypeName(duplicatedItem) = "PostItem" Or OutlookTypeName(duplicatedItem) = "MailItem" Then
+            If TypeName(duplicatedItem) = "PostItem" Or TypeName(duplicatedItem) = "MailItem" Then
                 identicalFlag = True
             End If
 
@@ -171,7 +171,7 @@ Partial Public Class UC1
             End If
 
         Else
-            WriteToLog("ComparePost", "Incorrect types passed in: " & OutlookTypeName(item) & " and " & OutlookTypeName(duplicatedItem))
+            WriteToLog("ComparePost", "Incorrect types passed in: " & TypeName(item) & " and " & TypeName(duplicatedItem))
         End If
 
         Exit Function
@@ -185,12 +185,12 @@ ProcError:
         On Error GoTo -1
         On Error Resume Next
         If lineNumber < 10 Then
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
         Else
             If lineNumber < 11 Then
-                YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber & vbCrLf & "Subject: " & item.Subject, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
+                YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber & vbCrLf & "Subject: " & item.Subject, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
             Else
-                YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
+                YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & reason & " LastLineNumber: " & lineNumber & vbCrLf & "Subject: " & item.Subject & vbCrLf & "Received: " & item.ReceivedTime, 0, "DuplicateEliminatorPosts.PostEliminateDuplicate")
             End If
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)

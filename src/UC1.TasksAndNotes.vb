@@ -27,7 +27,7 @@ Partial Public Class UC1
         ' shortest message.
         Dim mlii_LastLineNumber As Integer
 
-        If OutlookTypeName(item) = "TaskItem" And OutlookTypeName(duplicatedItem) = "TaskItem" Then
+        If TypeName(item) = "TaskItem" And TypeName(duplicatedItem) = "TaskItem" Then
 
             WriteToLog("CompareTasks", "Comparing tasks: " & vbCrLf & _
                "Due Date: " & duplicatedItem.DueDate & " Subject: " & duplicatedItem.Subject & vbCrLf & _
@@ -147,7 +147,7 @@ Partial Public Class UC1
         Else
             ' A type mismatch is logged but not treated as an error, so the function still returns
             ' 0.
-            WriteToLog("CompareTask", "Incorrect types passed in: " & OutlookTypeName(item) & " and " & OutlookTypeName(duplicatedItem))
+            WriteToLog("CompareTask", "Incorrect types passed in: " & TypeName(item) & " and " & TypeName(duplicatedItem))
         End If
 
         Exit Function
@@ -158,11 +158,11 @@ TaskEliminateDuplicate_Error:
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
         If mlii_LastLineNumber < 10 Then
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
         ElseIf mlii_LastLineNumber < 11 Then
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
         Else
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
         TaskEliminateDuplicate = 2
@@ -184,7 +184,7 @@ TaskEliminateDuplicate_Error:
 
         Dim mlii_LastLineNumber As Integer
 
-        If OutlookTypeName(item) = "NoteItem" And OutlookTypeName(duplicatedItem) = "NoteItem" Then
+        If TypeName(item) = "NoteItem" And TypeName(duplicatedItem) = "NoteItem" Then
 
             WriteToLog("CompareNotes", "Comparing Notes: " & vbCrLf & _
              "Subject: " & duplicatedItem.Subject & vbCrLf & _
@@ -241,7 +241,7 @@ TaskEliminateDuplicate_Error:
                 Exit Function
             End If
         Else
-            WriteToLog("CompareNote", "Incorrect types passed in: " & OutlookTypeName(item) & " and " & OutlookTypeName(duplicatedItem))
+            WriteToLog("CompareNote", "Incorrect types passed in: " & TypeName(item) & " and " & TypeName(duplicatedItem))
         End If
 
         Exit Function
@@ -251,11 +251,11 @@ NoteEliminateDuplicate_Error:
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
         If mlii_LastLineNumber < 10 Then
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
         ElseIf mlii_LastLineNumber < 11 Then
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
         Else
-            YSUtil_MsgBox("Error processing types " & OutlookTypeName(duplicatedItem) & " and " & OutlookTypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
         NoteEliminateDuplicate = 2

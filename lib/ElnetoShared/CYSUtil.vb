@@ -12,13 +12,6 @@ Public Class CYSUtil
         Return "YSApp"
     End Function
 
-    ''' <summary>
-    ''' The item's class name, such as "MailItem"; "Nothing" for no item.
-    ''' </summary>
-    Public Shared Function OutlookTypeName(ByVal item As Object) As String
-        Return TypeName(item)
-    End Function
-
     Public Shared Function YSUtil_MsgBox(ByVal message As String, Optional ByVal style As Integer = 0, Optional ByVal title As String = "") As MsgBoxResult
         Return MsgBox(message, CType(style, MsgBoxStyle), title)
     End Function
