@@ -17,7 +17,7 @@ Partial Public Class UC1
 
         ' Any failing write jumps to the handler, which leaves the keys already written in place.
         ' A failed Apply can therefore leave some sections updated and others not.
-        On Error GoTo Err_Renamed
+        On Error GoTo ErrHandler
 
         'Global parms
         SaveSetting(YSUtil_GetAppTitle, "DupElim", "MaxDuplicates", m_maxDuplicates)
@@ -270,7 +270,7 @@ Partial Public Class UC1
         ' set, so the page still counts as changed.
         m_isDirty = False
         Exit Sub
-Err_Renamed:
+ErrHandler:
         ' The error is shown and Apply returns normally without raising it again. A caller sees no
         ' exception; only the still-set dirty flag reflects the failure.
         YSUtil_MsgBox("Error occurred saving settings.  Reason: " & Err.Description, 0, "DupElim.Apply")

@@ -35,9 +35,9 @@ Partial Public Class UC1
 
 		Exit Sub
 ErrHandler:
-        ' The title is built from Globals_Renamed.m_section, which UserControl_Show sets to
+        ' The title is built from Globals.m_section, which UserControl_Show sets to
         ' "DupElim", giving "DupElim.SetDirty".
-        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, 0, Globals_Renamed.m_section & ".SetDirty")
+        YSUtil_MsgBox("Error occurred.  Reason: " & Err.Description, 0, Globals.m_section & ".SetDirty")
 	End Sub
 	 
 	''' <summary>
@@ -733,7 +733,7 @@ EventExitSub:
         m_initializing = True
         ' This is set before any step that can fail, because both this handler's and SetDirty's
         ' error titles depend on the section name.
-        Globals_Renamed.m_section = "DupElim"
+        Globals.m_section = "DupElim"
 
         ' errLoc records the last step reached, and the error message reports it.
         ' RefreshErrorState has no marker of its own, so a failure there is reported as 16.

@@ -217,14 +217,14 @@ ProcError:
     Cursor.Current = Cursors.Default
     If Not DuplicatedItem Is Nothing Then
       YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & " at line " & intD & ".  Reason: " &
-          Err.Description & vbCrLf & "Subject: " & DuplicatedItem.Subject, vbOKOnly, Globals_Renamed.m_section & ".EliminateDuplicatesAcrossFolders")
+          Err.Description & vbCrLf & "Subject: " & DuplicatedItem.Subject, vbOKOnly, Globals.m_section & ".EliminateDuplicatesAcrossFolders")
     Else
       If Not olItem Is Nothing Then
         YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & ".  Reason: " &
-          Err.Description & " LastLineNumber: " & intD & vbCrLf & "Subject: " & olItem.Subject, vbOKOnly, Globals_Renamed.m_section & ".EliminateDuplicatesAcrossFolders")
+          Err.Description & " LastLineNumber: " & intD & vbCrLf & "Subject: " & olItem.Subject, vbOKOnly, Globals.m_section & ".EliminateDuplicatesAcrossFolders")
       Else
         YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & ".  Reason: " &
-           Err.Description & " LastLineNumber: " & intD, vbOKOnly, Globals_Renamed.m_section & ".EliminateDuplicatesAcrossFolders")
+           Err.Description & " LastLineNumber: " & intD, vbOKOnly, Globals.m_section & ".EliminateDuplicatesAcrossFolders")
       End If
     End If
     WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)

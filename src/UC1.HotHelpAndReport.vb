@@ -109,7 +109,7 @@ ErrorHandler:
 
 End Class
 
-Friend Module Globals_Renamed
+Friend Module Globals
 
     Public Const m_section_main As String = "DupElim"
     Public Const m_friendlyName As String = "Eliminate Duplicates" 'message box caption

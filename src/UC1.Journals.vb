@@ -167,19 +167,19 @@ ErrHandler:
                         & TypeName(item) & ".  Reason: " _
                        & Err.Description & " LastLineNumber: " & lineNum & vbCrLf _
                        & "Subject: " & item.Subject & vbCrLf & "Start: " & item.Start,
-                       0, Globals_Renamed.m_section & ".JournalEliminateDuplicate")
+                       0, Globals.m_section & ".JournalEliminateDuplicate")
         Else
           ElnetoShared.CYSUtil.YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " _
                         & TypeName(item) & ".  Reason: " _
                         & Err.Description & " LastLineNumber: " & lineNum & vbCrLf _
                         & "Subject: " & item.Subject,
-                        0, Globals_Renamed.m_section & ".JournalEliminateDuplicate")
+                        0, Globals.m_section & ".JournalEliminateDuplicate")
         End If
       Else
         ElnetoShared.CYSUtil.YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " _
                       & TypeName(item) & ".  Reason: " _
                       & Err.Description & " LastLineNumber: " & lineNum,
-                      0, Globals_Renamed.m_section & ".JournalEliminateDuplicate")
+                      0, Globals.m_section & ".JournalEliminateDuplicate")
       End If
       WriteToReport("Eliminate Duplicates Report.txt",
                     "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)

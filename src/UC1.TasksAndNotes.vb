@@ -158,11 +158,11 @@ TaskEliminateDuplicate_Error:
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
         If mlii_LastLineNumber < 10 Then
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
         ElseIf mlii_LastLineNumber < 11 Then
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
         Else
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".TaskEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
         TaskEliminateDuplicate = 2
@@ -251,11 +251,11 @@ NoteEliminateDuplicate_Error:
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
         If mlii_LastLineNumber < 10 Then
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
         ElseIf mlii_LastLineNumber < 11 Then
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
         Else
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals_Renamed.m_section & ".NoteEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
         NoteEliminateDuplicate = 2
