@@ -48,7 +48,7 @@ Partial Public Class UC1
             If DeleteDuplicateItem Then
                 ' LastLineNumber tells the error handler how much detail it can show.
                 LastLineNumber = 11
-                If m_options(2, 1) = "True" Then ' subject check
+                If m_options(m_appointmentsIndex, m_apptOption_subject) = "True" Then ' subject check
                     If item.Subject <> duplicatedItem.Subject Then DeleteDuplicateItem = False
                 End If
             End If
@@ -56,7 +56,7 @@ Partial Public Class UC1
             'Do start times match?
             If DeleteDuplicateItem Then
                 LastLineNumber = 14
-                If m_options(2, 3) = "True" Then 'start times
+                If m_options(m_appointmentsIndex, m_apptOption_start) = "True" Then 'start times
                     ' An unreadable or unconvertible start time is cleared here and the start
                     ' check counts as passed.
                     On Error Resume Next
@@ -88,7 +88,7 @@ Partial Public Class UC1
                 LastLineNumber = 16
                 ' Unlike the start check, a failure reading the end times goes to ErrorHandler and
                 ' returns 2.
-                If m_options(2, 4) = "True" Then 'end times
+                If m_options(m_appointmentsIndex, m_apptOption_end) = "True" Then 'end times
                     secondsDifference = Math.Abs(DateDiff(DateInterval.Second, CDate(item.End), CDate(duplicatedItem.End)))
                     If secondsDifference > m_compareWithinSeconds Then
                         DeleteDuplicateItem = False
@@ -106,7 +106,7 @@ Partial Public Class UC1
             'do the recurrences match?
             If DeleteDuplicateItem Then
                 LastLineNumber = 22
-                If m_options(2, 7) = "True" Then 'recurrence
+                If m_options(m_appointmentsIndex, m_apptOption_recurrenceState) = "True" Then 'recurrence
                     If item.RecurrenceState <> duplicatedItem.RecurrenceState Then
                         DeleteDuplicateItem = False
                         Sendstr = "CompareAppointments"
@@ -122,7 +122,7 @@ Partial Public Class UC1
             'do the required attendees match?
             If DeleteDuplicateItem Then
                 LastLineNumber = 24
-                If m_options(2, 8) = "True" Then 'Required Attendees
+                If m_options(m_appointmentsIndex, m_apptOption_requiredAttendees) = "True" Then 'Required Attendees
                     If item.RequiredAttendees <> duplicatedItem.RequiredAttendees Then
                         DeleteDuplicateItem = False
                         Dim temp As String
@@ -138,7 +138,7 @@ Partial Public Class UC1
             'do the locations match?
             If DeleteDuplicateItem Then
                 LastLineNumber = 26
-                If m_options(2, 2) = "True" Then 'ApptLocation
+                If m_options(m_appointmentsIndex, m_apptOption_location) = "True" Then 'ApptLocation
                     Dim temp As String
                     Dim itemloc As String
                     Dim dupeloc As String
@@ -169,7 +169,7 @@ Partial Public Class UC1
             'do the bodies match?
             If DeleteDuplicateItem Then
                 LastLineNumber = 18
-                If m_options(2, 5) = "True" Then 'body text
+                If m_options(m_appointmentsIndex, m_apptOption_body) = "True" Then 'body text
                     ' These finer LastLineNumber values are all 14 or more, so an error here
                     ' reports the subject and the start date.
                     LastLineNumber = 182
@@ -196,7 +196,7 @@ Partial Public Class UC1
             'do the categories match?
             If DeleteDuplicateItem Then
                 LastLineNumber = 20
-                If m_options(2, 6) = "True" Then 'categories
+                If m_options(m_appointmentsIndex, m_apptOption_categories) = "True" Then 'categories
                     If item.Categories <> duplicatedItem.Categories Then
                         DeleteDuplicateItem = False
                         Sendstr = "CompareAppointments"

@@ -79,7 +79,7 @@ Partial Public Class UC1
             ' contacts count as duplicates and the second is removed.
             If bAllSame = True Then
                 'Check to see if Option is chosen...
-                If m_options(1, 11) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_lastName) = "True" Then
                     iLast = 112
                     zLastName2 = Strip(item.LastName)
                     iLast = 114
@@ -96,7 +96,7 @@ Partial Public Class UC1
 
             If bAllSame = True Then
                 'Check to see if Option is chosen...
-                If m_options(1, 1) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_firstName) = "True" Then
                     iLast = 122
                     zFirstName2 = Strip(item.FirstName)
                     iLast = 124
@@ -115,7 +115,7 @@ Partial Public Class UC1
                 iLast = 12
 
                 'Check to see if Option is chosen...
-                If m_options(1, 2) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_companyName) = "True" Then
                     'check Business Company Name
                     zCompany2 = Strip(item.CompanyName)
                     zCompany1 = Strip(duplicatedItem.CompanyName)
@@ -129,7 +129,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 13
                 'Check to see if Option is chosen...
-                If m_options(1, 12) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_fileAs) = "True" Then
                     ' File As is compared as stored, with no stripping, unlike the name and
                     ' company fields.
                     If item.FileAs <> duplicatedItem.FileAs Then
@@ -143,7 +143,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 14
                 'Check to see if Option is chosen...
-                If m_options(1, 3) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_businessAddr) = "True" Then
                     'check Business Address..
                     zBusAddr2 = StripCrLf(item.BusinessAddress)
                     zBusAddr1 = StripCrLf(duplicatedItem.BusinessAddress)
@@ -159,7 +159,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 16
                 'Check to see if Option is chosen...
-                If m_options(1, 4) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_homeAddr) = "True" Then
                     'Check Home Address...
                     zHomeAddr2 = StripCrLf(item.HomeAddress)
                     zHomeAddr1 = StripCrLf(duplicatedItem.HomeAddress)
@@ -175,7 +175,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 18
                 'Check to see if Option is chosen...
-                If m_options(1, 5) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_businessPhone) = "True" Then
                     'check Phones, Business phone...
                     zBusPhone2 = StripPunctuation(item.BusinessTelephoneNumber)
                     zBusPhone1 = StripPunctuation(duplicatedItem.BusinessTelephoneNumber)
@@ -205,7 +205,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 20
                 'Check to see if Option is chosen...
-                If m_options(1, 6) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_businessFax) = "True" Then
                     'Check Fax Number...
                     zBusPhone2 = StripPunctuation(item.BusinessFaxNumber)
                     zBusPhone1 = StripPunctuation(duplicatedItem.BusinessFaxNumber)
@@ -223,7 +223,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 23
                 'Check to see if Option is chosen...
-                If m_options(1, 8) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_email) = "True" Then
 
                     'Check the 3 E-mail addresses...
                     If item.Email1Address <> duplicatedItem.Email1Address Then
@@ -248,7 +248,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 26
                 'Check to see if Option is chosen...
-                If m_options(1, 9) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_homePhone) = "True" Then
                     'check Phones, Home phone...
                     zHomePhone2 = StripPunctuation(item.HomeTelephoneNumber)
                     zHomePhone1 = StripPunctuation(duplicatedItem.HomeTelephoneNumber)
@@ -274,7 +274,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 30
                 'Check to see if Option is chosen...
-                If m_options(1, 10) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_mobilePhone) = "True" Then
                     'Check Mobile Phone Number...
                     zHomePhone2 = StripPunctuation(item.MobileTelephoneNumber)
                     zHomePhone1 = StripPunctuation(duplicatedItem.MobileTelephoneNumber)
@@ -293,7 +293,7 @@ Partial Public Class UC1
             If bAllSame = True Then
                 iLast = 22
                 'Check to see if Option is chosen...
-                If m_options(1, 7) = "True" Then
+                If m_options(m_contactsIndex, m_contactOption_notesArea) = "True" Then
                     'Check Bodies...
                     zBody2 = Strip(item.body)
                     zBody1 = Strip(duplicatedItem.body)

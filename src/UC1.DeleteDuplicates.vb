@@ -496,31 +496,31 @@ ErrHandler:
 
         sortString = ""
 
-        If m_options(1, 2) = "True" Then
+        If m_options(m_contactsIndex, m_contactOption_companyName) = "True" Then
             sortString = SmartAppendSortField(sortString, "[CompanyName]")
         End If
 
-        If m_options(1, 11) = "True" Then
+        If m_options(m_contactsIndex, m_contactOption_lastName) = "True" Then
             sortString = SmartAppendSortField(sortString, "[LastName]")
         End If
 
-        If m_options(1, 1) = "True" Then
+        If m_options(m_contactsIndex, m_contactOption_firstName) = "True" Then
             sortString = SmartAppendSortField(sortString, "[FirstName]")
         End If
 
-        If m_options(1, 12) = "True" Then
+        If m_options(m_contactsIndex, m_contactOption_fileAs) = "True" Then
             sortString = SmartAppendSortField(sortString, "[FileAs]")
         End If
 
-        If m_options(1, 8) = "True" Then
+        If m_options(m_contactsIndex, m_contactOption_email) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Email1Address]")
         End If
 
-        If m_options(1, 8) = "True" Then
+        If m_options(m_contactsIndex, m_contactOption_email) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Email2Address]")
         End If
 
-        If m_options(1, 8) = "True" Then
+        If m_options(m_contactsIndex, m_contactOption_email) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Email3Address]")
         End If
 
@@ -534,31 +534,31 @@ ErrHandler:
 
         sortString = ""
 
-        If m_options(0, 1) = "True" Then
+        If m_options(m_emailIndex, m_emailOption_subject) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Subject]")
         End If
 
-        If m_options(0, 7) = "True" Then
+        If m_options(m_emailIndex, m_emailOption_receivedTime) = "True" Then
             sortString = SmartAppendSortField(sortString, "[ReceivedTime]")
         End If
 
-        If m_options(0, 4) = "True" Then
+        If m_options(m_emailIndex, m_emailOption_senderName) = "True" Then
             sortString = SmartAppendSortField(sortString, "[SenderName]")
         End If
 
-        If m_options(0, 5) = "True" Then
+        If m_options(m_emailIndex, m_emailOption_importance) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Importance]")
         End If
 
-        If m_options(0, 6) = "True" Then
+        If m_options(m_emailIndex, m_emailOption_sentTime) = "True" Then
             sortString = SmartAppendSortField(sortString, "[SentOn]")
         End If
 
-        If m_options(0, 8) = "True" Then
+        If m_options(m_emailIndex, m_emailOption_recipientsName) = "True" Then
             sortString = SmartAppendSortField(sortString, "[To]")
         End If
 
-        If m_options(0, 2) = "True" Then
+        If m_options(m_emailIndex, m_emailOption_body) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Body]")
         End If
 
@@ -571,27 +571,27 @@ ErrHandler:
 
         sortString = ""
 
-        If m_options(2, 1) = "True" Then
+        If m_options(m_appointmentsIndex, m_apptOption_subject) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Subject]")
         End If
 
-        If m_options(2, 3) = "True" Then
+        If m_options(m_appointmentsIndex, m_apptOption_start) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Start]")
         End If
 
-        If m_options(2, 4) = "True" Then
+        If m_options(m_appointmentsIndex, m_apptOption_end) = "True" Then
             sortString = SmartAppendSortField(sortString, "[End]")
         End If
 
-        If m_options(2, 8) = "True" Then
+        If m_options(m_appointmentsIndex, m_apptOption_requiredAttendees) = "True" Then
             sortString = SmartAppendSortField(sortString, "[RequiredAttendees]")
         End If
 
-        If m_options(2, 2) = "True" Then
+        If m_options(m_appointmentsIndex, m_apptOption_location) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Location]")
         End If
 
-        If m_options(2, 5) = "True" Then
+        If m_options(m_appointmentsIndex, m_apptOption_body) = "True" Then
             sortString = SmartAppendSortField(sortString, "[body]")
         End If
 
@@ -604,34 +604,34 @@ ErrHandler:
 
         sortString = ""
 
-        If m_options(3, 1) = "True" Then
+        If m_options(m_tasksIndex, m_taskOption_subject) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Subject]")
         End If
 
-        If m_options(3, 2) = "True" Then
+        If m_options(m_tasksIndex, m_taskOption_dueDate) = "True" Then
             sortString = SmartAppendSortField(sortString, "[DueDate]")
         End If
 
-        If m_options(3, 3) = "True" Then
+        If m_options(m_tasksIndex, m_taskOption_startDate) = "True" Then
             sortString = SmartAppendSortField(sortString, "[StartDate]")
         End If
 
-        If m_options(3, 4) = "True" Then
+        If m_options(m_tasksIndex, m_taskOption_status) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Status]")
         End If
 
-        If m_options(3, 5) = "True" Then
+        If m_options(m_tasksIndex, m_taskOption_importance) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Importance]")
         End If
 
-        If m_options(3, 6) = "True" Then
+        If m_options(m_tasksIndex, m_taskOption_percentComplete) = "True" Then
             sortString = SmartAppendSortField(sortString, "[PercentComplete]")
         End If
-        If m_options(3, 7) = "True" Then
+        If m_options(m_tasksIndex, m_taskOption_owner) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Owner]")
         End If
 
-        If m_options(3, 8) = "True" Then
+        If m_options(m_tasksIndex, m_taskOption_body) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Body]")
         End If
 
@@ -645,15 +645,15 @@ ErrHandler:
 
         sortString = ""
 
-        If m_options(4, 1) = "True" Then
+        If m_options(m_notesIndex, m_noteOption_subject) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Subject]")
         End If
 
-        If m_options(4, 2) = "True" Then
+        If m_options(m_notesIndex, m_noteOption_color) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Color]")
         End If
 
-        If m_options(4, 3) = "True" Then
+        If m_options(m_notesIndex, m_noteOption_body) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Body]")
         End If
 
@@ -666,23 +666,23 @@ ErrHandler:
 
         sortString = ""
 
-        If m_options(5, 1) = "True" Then
+        If m_options(m_journalsIndex, m_journalOption_subject) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Subject]")
         End If
 
-        If m_options(5, 2) = "True" Then
+        If m_options(m_journalsIndex, m_journalOption_body) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Body]")
         End If
 
-        If m_options(5, 5) = "True" Then
+        If m_options(m_journalsIndex, m_journalOption_start) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Start]")
         End If
 
-        If m_options(5, 6) = "True" Then
+        If m_options(m_journalsIndex, m_journalOption_end) = "True" Then
             sortString = SmartAppendSortField(sortString, "[End]")
         End If
 
-        If m_options(5, 7) = "True" Then
+        If m_options(m_journalsIndex, m_journalOption_contactNames) = "True" Then
             sortString = SmartAppendSortField(sortString, "[ContactNames]")
         End If
 
@@ -695,27 +695,27 @@ ErrHandler:
 
         sortString = ""
 
-        If m_options(6, 1) = "True" Then
+        If m_options(m_postsIndex, m_postOption_subject) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Subject]")
         End If
 
-        If m_options(6, 7) = "True" Then
+        If m_options(m_postsIndex, m_postOption_receivedTime) = "True" Then
             sortString = SmartAppendSortField(sortString, "[ReceivedTime]")
         End If
 
-        If m_options(6, 4) = "True" Then
+        If m_options(m_postsIndex, m_postOption_senderName) = "True" Then
             sortString = SmartAppendSortField(sortString, "[SenderName]")
         End If
 
-        If m_options(6, 5) = "True" Then
+        If m_options(m_postsIndex, m_postOption_importance) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Importance]")
         End If
 
-        If m_options(6, 6) = "True" Then
+        If m_options(m_postsIndex, m_postOption_sentTime) = "True" Then
             sortString = SmartAppendSortField(sortString, "[SentOn]")
         End If
 
-        If m_options(6, 2) = "True" Then
+        If m_options(m_postsIndex, m_postOption_body) = "True" Then
             sortString = SmartAppendSortField(sortString, "[Body]")
         End If
 

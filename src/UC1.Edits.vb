@@ -50,72 +50,72 @@ ErrHandler:
 		If chkSubject.CheckState Then
 			' The options are kept as the strings "True" and "False", not Booleans. Any code that
 			' reads m_options must compare against these exact strings.
-			m_options(0, 1) = "True"
+			m_options(m_emailIndex, m_emailOption_subject) = "True"
 		Else
-			m_options(0, 1) = "False"
+			m_options(m_emailIndex, m_emailOption_subject) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkBody_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkBody.CheckStateChanged
 		If chkBody.CheckState Then
-			m_options(0, 2) = "True"
+			m_options(m_emailIndex, m_emailOption_body) = "True"
 		Else
-			m_options(0, 2) = "False"
+			m_options(m_emailIndex, m_emailOption_body) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkAttachmentsCount_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAttachmentsCount.CheckStateChanged
         If chkAttachmentsCount.CheckState Then
-            m_options(0, 3) = "True"
+            m_options(m_emailIndex, m_emailOption_attachments) = "True"
         Else
-            m_options(0, 3) = "False"
+            m_options(m_emailIndex, m_emailOption_attachments) = "False"
         End If
         SetDirty()
     End Sub
 	
 	Private Sub chkSenderName_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkSenderName.CheckStateChanged
 		If chkSenderName.CheckState Then
-			m_options(0, 4) = "True"
+			m_options(m_emailIndex, m_emailOption_senderName) = "True"
 		Else
-			m_options(0, 4) = "False"
+			m_options(m_emailIndex, m_emailOption_senderName) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkImportance_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkImportance.CheckStateChanged
 		If chkImportance.CheckState Then
-			m_options(0, 5) = "True"
+			m_options(m_emailIndex, m_emailOption_importance) = "True"
 		Else
-			m_options(0, 5) = "False"
+			m_options(m_emailIndex, m_emailOption_importance) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkSentTime_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkSentTime.CheckStateChanged
 		If chkSentTime.CheckState Then
-			m_options(0, 6) = "True"
+			m_options(m_emailIndex, m_emailOption_sentTime) = "True"
 		Else
-			m_options(0, 6) = "False"
+			m_options(m_emailIndex, m_emailOption_sentTime) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkReceivedTime_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkReceivedTime.CheckStateChanged
 		If chkReceivedTime.CheckState Then
-			m_options(0, 7) = "True"
+			m_options(m_emailIndex, m_emailOption_receivedTime) = "True"
 		Else
-			m_options(0, 7) = "False"
+			m_options(m_emailIndex, m_emailOption_receivedTime) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkRecipientsName_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkRecipientsName.CheckStateChanged
 		If chkRecipientsName.CheckState Then
-			m_options(0, 8) = "True"
+			m_options(m_emailIndex, m_emailOption_recipientsName) = "True"
 		Else
-			m_options(0, 8) = "False"
+			m_options(m_emailIndex, m_emailOption_recipientsName) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -126,108 +126,108 @@ ErrHandler:
 	''' </summary>
 	Private Sub chkFirstName_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkFirstName.CheckStateChanged
 		If chkFirstName.CheckState Then
-			m_options(1, 1) = "True"
+			m_options(m_contactsIndex, m_contactOption_firstName) = "True"
 		Else
-			m_options(1, 1) = "False"
+			m_options(m_contactsIndex, m_contactOption_firstName) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkCompanyName_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkCompanyName.CheckStateChanged
 		If chkCompanyName.CheckState Then
-			m_options(1, 2) = "True"
+			m_options(m_contactsIndex, m_contactOption_companyName) = "True"
 		Else
-			m_options(1, 2) = "False"
+			m_options(m_contactsIndex, m_contactOption_companyName) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkBusinessAddress_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkBusinessAddress.CheckStateChanged
 		If chkBusinessAddress.CheckState Then
-			m_options(1, 3) = "True"
+			m_options(m_contactsIndex, m_contactOption_businessAddr) = "True"
 		Else
-			m_options(1, 3) = "False"
+			m_options(m_contactsIndex, m_contactOption_businessAddr) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkHomeAddress_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkHomeAddress.CheckStateChanged
 		If chkHomeAddress.CheckState Then
-			m_options(1, 4) = "True"
+			m_options(m_contactsIndex, m_contactOption_homeAddr) = "True"
 		Else
-			m_options(1, 4) = "False"
+			m_options(m_contactsIndex, m_contactOption_homeAddr) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkBusinessTelephone_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkBusinessTelephone.CheckStateChanged
 		If chkBusinessTelephone.CheckState Then
-			m_options(1, 5) = "True"
+			m_options(m_contactsIndex, m_contactOption_businessPhone) = "True"
 		Else
-			m_options(1, 5) = "False"
+			m_options(m_contactsIndex, m_contactOption_businessPhone) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkBusinessFax_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkBusinessFax.CheckStateChanged
 		If chkBusinessFax.CheckState Then
-			m_options(1, 6) = "True"
+			m_options(m_contactsIndex, m_contactOption_businessFax) = "True"
 		Else
-			m_options(1, 6) = "False"
+			m_options(m_contactsIndex, m_contactOption_businessFax) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkNotesArea_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkNotesArea.CheckStateChanged
 		If chkNotesArea.CheckState Then
-			m_options(1, 7) = "True"
+			m_options(m_contactsIndex, m_contactOption_notesArea) = "True"
 		Else
-			m_options(1, 7) = "False"
+			m_options(m_contactsIndex, m_contactOption_notesArea) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkEmailAddress_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkEmailAddress.CheckStateChanged
 		If chkEmailAddress.CheckState Then
-			m_options(1, 8) = "True"
+			m_options(m_contactsIndex, m_contactOption_email) = "True"
 		Else
-			m_options(1, 8) = "False"
+			m_options(m_contactsIndex, m_contactOption_email) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkHomePhone_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkHomePhone.CheckStateChanged
 		If chkHomePhone.CheckState Then
-			m_options(1, 9) = "True"
+			m_options(m_contactsIndex, m_contactOption_homePhone) = "True"
 		Else
-			m_options(1, 9) = "False"
+			m_options(m_contactsIndex, m_contactOption_homePhone) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkMobilePhone_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkMobilePhone.CheckStateChanged
 		If chkMobilePhone.CheckState Then
-			m_options(1, 10) = "True"
+			m_options(m_contactsIndex, m_contactOption_mobilePhone) = "True"
 		Else
-			m_options(1, 10) = "False"
+			m_options(m_contactsIndex, m_contactOption_mobilePhone) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkLastName_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkLastName.CheckStateChanged
 		If chkLastName.CheckState Then
-			m_options(1, 11) = "True"
+			m_options(m_contactsIndex, m_contactOption_lastName) = "True"
 		Else
-			m_options(1, 11) = "False"
+			m_options(m_contactsIndex, m_contactOption_lastName) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkFileAs_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkFileAs.CheckStateChanged
 		If chkFileAs.CheckState Then
-			m_options(1, 12) = "True"
+			m_options(m_contactsIndex, m_contactOption_fileAs) = "True"
 		Else
-			m_options(1, 12) = "False"
+			m_options(m_contactsIndex, m_contactOption_fileAs) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -237,72 +237,72 @@ ErrHandler:
 	''' </summary>
 	Private Sub chkAppointmentSubject_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAppointmentSubject.CheckStateChanged
 		If chkAppointmentSubject.CheckState Then
-			m_options(2, 1) = "True"
+			m_options(m_appointmentsIndex, m_apptOption_subject) = "True"
 		Else
-			m_options(2, 1) = "False"
+			m_options(m_appointmentsIndex, m_apptOption_subject) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkLocation_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkLocation.CheckStateChanged
 		If chkLocation.CheckState Then
-			m_options(2, 2) = "True"
+			m_options(m_appointmentsIndex, m_apptOption_location) = "True"
 		Else
-			m_options(2, 2) = "False"
+			m_options(m_appointmentsIndex, m_apptOption_location) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkStart_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkStart.CheckStateChanged
 		If chkStart.CheckState Then
-			m_options(2, 3) = "True"
+			m_options(m_appointmentsIndex, m_apptOption_start) = "True"
 		Else
-			m_options(2, 3) = "False"
+			m_options(m_appointmentsIndex, m_apptOption_start) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkEnd_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkEnd.CheckStateChanged
 		If chkEnd.CheckState Then
-			m_options(2, 4) = "True"
+			m_options(m_appointmentsIndex, m_apptOption_end) = "True"
 		Else
-			m_options(2, 4) = "False"
+			m_options(m_appointmentsIndex, m_apptOption_end) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkAppointmentBody_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAppointmentBody.CheckStateChanged
 		If chkAppointmentBody.CheckState Then
-			m_options(2, 5) = "True"
+			m_options(m_appointmentsIndex, m_apptOption_body) = "True"
 		Else
-			m_options(2, 5) = "False"
+			m_options(m_appointmentsIndex, m_apptOption_body) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkCategories_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkCategories.CheckStateChanged
 		If chkCategories.CheckState Then
-			m_options(2, 6) = "True"
+			m_options(m_appointmentsIndex, m_apptOption_categories) = "True"
 		Else
-			m_options(2, 6) = "False"
+			m_options(m_appointmentsIndex, m_apptOption_categories) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkRecurrenceState_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkRecurrenceState.CheckStateChanged
 		If chkRecurrenceState.CheckState Then
-			m_options(2, 7) = "True"
+			m_options(m_appointmentsIndex, m_apptOption_recurrenceState) = "True"
 		Else
-			m_options(2, 7) = "False"
+			m_options(m_appointmentsIndex, m_apptOption_recurrenceState) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkRequiredAttendees_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkRequiredAttendees.CheckStateChanged
 		If chkRequiredAttendees.CheckState Then
-			m_options(2, 8) = "True"
+			m_options(m_appointmentsIndex, m_apptOption_requiredAttendees) = "True"
 		Else
-			m_options(2, 8) = "False"
+			m_options(m_appointmentsIndex, m_apptOption_requiredAttendees) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -312,72 +312,72 @@ ErrHandler:
 	''' </summary>
 	Private Sub chkTaskSubject_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTaskSubject.CheckStateChanged
 		If chkTaskSubject.CheckState Then
-			m_options(3, 1) = "True"
+			m_options(m_tasksIndex, m_taskOption_subject) = "True"
 		Else
-			m_options(3, 1) = "False"
+			m_options(m_tasksIndex, m_taskOption_subject) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkTaskDueDate_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTaskDueDate.CheckStateChanged
 		If chkTaskDueDate.CheckState Then
-			m_options(3, 2) = "True"
+			m_options(m_tasksIndex, m_taskOption_dueDate) = "True"
 		Else
-			m_options(3, 2) = "False"
+			m_options(m_tasksIndex, m_taskOption_dueDate) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkTaskStartDate_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTaskStartDate.CheckStateChanged
 		If chkTaskStartDate.CheckState Then
-			m_options(3, 3) = "True"
+			m_options(m_tasksIndex, m_taskOption_startDate) = "True"
 		Else
-			m_options(3, 3) = "False"
+			m_options(m_tasksIndex, m_taskOption_startDate) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkTaskStatus_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTaskStatus.CheckStateChanged
 		If chkTaskStatus.CheckState Then
-			m_options(3, 4) = "True"
+			m_options(m_tasksIndex, m_taskOption_status) = "True"
 		Else
-			m_options(3, 4) = "False"
+			m_options(m_tasksIndex, m_taskOption_status) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkTaskImportance_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTaskImportance.CheckStateChanged
 		If chkTaskImportance.CheckState Then
-			m_options(3, 5) = "True"
+			m_options(m_tasksIndex, m_taskOption_importance) = "True"
 		Else
-			m_options(3, 5) = "False"
+			m_options(m_tasksIndex, m_taskOption_importance) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkTaskPercentComplete_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTaskPercentComplete.CheckStateChanged
 		If chkTaskPercentComplete.CheckState Then
-			m_options(3, 6) = "True"
+			m_options(m_tasksIndex, m_taskOption_percentComplete) = "True"
 		Else
-			m_options(3, 6) = "False"
+			m_options(m_tasksIndex, m_taskOption_percentComplete) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkTaskOwner_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTaskOwner.CheckStateChanged
 		If chkTaskOwner.CheckState Then
-			m_options(3, 7) = "True"
+			m_options(m_tasksIndex, m_taskOption_owner) = "True"
 		Else
-			m_options(3, 7) = "False"
+			m_options(m_tasksIndex, m_taskOption_owner) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkTaskBody_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkTaskBody.CheckStateChanged
 		If chkTaskBody.CheckState Then
-			m_options(3, 8) = "True"
+			m_options(m_tasksIndex, m_taskOption_body) = "True"
 		Else
-			m_options(3, 8) = "False"
+			m_options(m_tasksIndex, m_taskOption_body) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -387,9 +387,9 @@ ErrHandler:
 	''' </summary>
 	Private Sub chkNoteSubject_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkNoteSubject.CheckStateChanged
 		If chkNoteSubject.CheckState Then
-			m_options(4, 1) = "True"
+			m_options(m_notesIndex, m_noteOption_subject) = "True"
 		Else
-			m_options(4, 1) = "False"
+			m_options(m_notesIndex, m_noteOption_subject) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -400,18 +400,18 @@ ErrHandler:
 	''' </summary>
 	Private Sub chkNoteBody_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkNoteBody.CheckStateChanged
 		If chkNoteBody.CheckState Then
-			m_options(4, 3) = "True"
+			m_options(m_notesIndex, m_noteOption_body) = "True"
 		Else
-			m_options(4, 3) = "False"
+			m_options(m_notesIndex, m_noteOption_body) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkNoteColor_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkNoteColor.CheckStateChanged
 		If chkNoteColor.CheckState Then
-			m_options(4, 2) = "True"
+			m_options(m_notesIndex, m_noteOption_color) = "True"
 		Else
-			m_options(4, 2) = "False"
+			m_options(m_notesIndex, m_noteOption_color) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -421,63 +421,63 @@ ErrHandler:
 	''' </summary>
 	Private Sub chkJournalSubject_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkJournalSubject.CheckStateChanged
 		If chkJournalSubject.CheckState Then
-			m_options(5, 1) = "True"
+			m_options(m_journalsIndex, m_journalOption_subject) = "True"
 		Else
-			m_options(5, 1) = "False"
+			m_options(m_journalsIndex, m_journalOption_subject) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkJournalBody_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkJournalBody.CheckStateChanged
 		If chkJournalBody.CheckState Then
-			m_options(5, 2) = "True"
+			m_options(m_journalsIndex, m_journalOption_body) = "True"
 		Else
-			m_options(5, 2) = "False"
+			m_options(m_journalsIndex, m_journalOption_body) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkJournalAttachmentsCount_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkJournalAttachmentsCount.CheckStateChanged
 		If chkJournalAttachmentsCount.CheckState Then
-			m_options(5, 3) = "True"
+			m_options(m_journalsIndex, m_journalOption_attachmentsCount) = "True"
 		Else
-			m_options(5, 3) = "False"
+			m_options(m_journalsIndex, m_journalOption_attachmentsCount) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkJournalCategories_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkJournalCategories.CheckStateChanged
 		If chkJournalCategories.CheckState Then
-			m_options(5, 4) = "True"
+			m_options(m_journalsIndex, m_journalOption_categories) = "True"
 		Else
-			m_options(5, 4) = "False"
+			m_options(m_journalsIndex, m_journalOption_categories) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkJournalStart_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkJournalStart.CheckStateChanged
 		If chkJournalStart.CheckState Then
-			m_options(5, 5) = "True"
+			m_options(m_journalsIndex, m_journalOption_start) = "True"
 		Else
-			m_options(5, 5) = "False"
+			m_options(m_journalsIndex, m_journalOption_start) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkJournalEnd_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkJournalEnd.CheckStateChanged
 		If chkJournalEnd.CheckState Then
-			m_options(5, 6) = "True"
+			m_options(m_journalsIndex, m_journalOption_end) = "True"
 		Else
-			m_options(5, 6) = "False"
+			m_options(m_journalsIndex, m_journalOption_end) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkJournalContactNames_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkJournalContactNames.CheckStateChanged
 		If chkJournalContactNames.CheckState Then
-			m_options(5, 7) = "True"
+			m_options(m_journalsIndex, m_journalOption_contactNames) = "True"
 		Else
-			m_options(5, 7) = "False"
+			m_options(m_journalsIndex, m_journalOption_contactNames) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -487,63 +487,63 @@ ErrHandler:
 	''' </summary>
 	Private Sub chkPostSubject_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPostSubject.CheckStateChanged
 		If chkPostSubject.CheckState Then
-			m_options(6, 1) = "True"
+			m_options(m_postsIndex, m_postOption_subject) = "True"
 		Else
-			m_options(6, 1) = "False"
+			m_options(m_postsIndex, m_postOption_subject) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkPostBody_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPostBody.CheckStateChanged
 		If chkPostBody.CheckState Then
-			m_options(6, 2) = "True"
+			m_options(m_postsIndex, m_postOption_body) = "True"
 		Else
-			m_options(6, 2) = "False"
+			m_options(m_postsIndex, m_postOption_body) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkPostAttachmentsCount_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPostAttachmentsCount.CheckStateChanged
 		If chkPostAttachmentsCount.CheckState Then
-			m_options(6, 3) = "True"
+			m_options(m_postsIndex, m_postOption_attachmentsCount) = "True"
 		Else
-			m_options(6, 3) = "False"
+			m_options(m_postsIndex, m_postOption_attachmentsCount) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkPostSenderName_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPostSenderName.CheckStateChanged
 		If chkPostSenderName.CheckState Then
-			m_options(6, 4) = "True"
+			m_options(m_postsIndex, m_postOption_senderName) = "True"
 		Else
-			m_options(6, 4) = "False"
+			m_options(m_postsIndex, m_postOption_senderName) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkPostImportance_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPostImportance.CheckStateChanged
 		If chkPostImportance.CheckState Then
-			m_options(6, 5) = "True"
+			m_options(m_postsIndex, m_postOption_importance) = "True"
 		Else
-			m_options(6, 5) = "False"
+			m_options(m_postsIndex, m_postOption_importance) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkPostSentTime_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPostSentTime.CheckStateChanged
 		If chkPostSentTime.CheckState Then
-			m_options(6, 6) = "True"
+			m_options(m_postsIndex, m_postOption_sentTime) = "True"
 		Else
-			m_options(6, 6) = "False"
+			m_options(m_postsIndex, m_postOption_sentTime) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkPostReceivedTime_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkPostReceivedTime.CheckStateChanged
 		If chkPostReceivedTime.CheckState Then
-			m_options(6, 7) = "True"
+			m_options(m_postsIndex, m_postOption_receivedTime) = "True"
 		Else
-			m_options(6, 7) = "False"
+			m_options(m_postsIndex, m_postOption_receivedTime) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -553,72 +553,72 @@ ErrHandler:
 	''' </summary>
 	Private Sub chkAcrossSubject_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAcrossSubject.CheckStateChanged
 		If chkAcrossSubject.CheckState Then
-			m_options(7, 1) = "True"
+			m_options(m_acrossIndex, m_acrossOption_subject) = "True"
 		Else
-			m_options(7, 1) = "False"
+			m_options(m_acrossIndex, m_acrossOption_subject) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkAcrossBody_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAcrossBody.CheckStateChanged
 		If chkAcrossBody.CheckState Then
-			m_options(7, 2) = "True"
+			m_options(m_acrossIndex, m_acrossOption_body) = "True"
 		Else
-			m_options(7, 2) = "False"
+			m_options(m_acrossIndex, m_acrossOption_body) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkAcrossAttachmentsCount_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAcrossAttachmentsCount.CheckStateChanged
         If chkAcrossAttachmentsCount.CheckState Then
-            m_options(7, 3) = "True"
+            m_options(m_acrossIndex, m_acrossOption_attachmentsCount) = "True"
         Else
-            m_options(7, 3) = "False"
+            m_options(m_acrossIndex, m_acrossOption_attachmentsCount) = "False"
         End If
         SetDirty()
     End Sub
 	
 	Private Sub chkAcrossSenderName_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAcrossSenderName.CheckStateChanged
 		If chkAcrossSenderName.CheckState Then
-			m_options(7, 4) = "True"
+			m_options(m_acrossIndex, m_acrossOption_senderName) = "True"
 		Else
-			m_options(7, 4) = "False"
+			m_options(m_acrossIndex, m_acrossOption_senderName) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkAcrossImportance_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAcrossImportance.CheckStateChanged
 		If chkAcrossImportance.CheckState Then
-			m_options(7, 5) = "True"
+			m_options(m_acrossIndex, m_acrossOption_importance) = "True"
 		Else
-			m_options(7, 5) = "False"
+			m_options(m_acrossIndex, m_acrossOption_importance) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkAcrossSentTime_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAcrossSentTime.CheckStateChanged
 		If chkAcrossSentTime.CheckState Then
-			m_options(7, 6) = "True"
+			m_options(m_acrossIndex, m_acrossOption_sentTime) = "True"
 		Else
-			m_options(7, 6) = "False"
+			m_options(m_acrossIndex, m_acrossOption_sentTime) = "False"
 		End If
         SetDirty()
     End Sub
 	
 	Private Sub chkAcrossReceivedTime_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAcrossReceivedTime.CheckStateChanged
 		If chkAcrossReceivedTime.CheckState Then
-			m_options(7, 7) = "True"
+			m_options(m_acrossIndex, m_acrossOption_receivedTime) = "True"
 		Else
-			m_options(7, 7) = "False"
+			m_options(m_acrossIndex, m_acrossOption_receivedTime) = "False"
 		End If
 		SetDirty()
 	End Sub
 	
 	Private Sub chkAcrossRecipientsName_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAcrossRecipientsName.CheckStateChanged
 		If chkAcrossRecipientsName.CheckState Then
-			m_options(7, 8) = "True"
+			m_options(m_acrossIndex, m_acrossOption_recipientsName) = "True"
 		Else
-			m_options(7, 8) = "False"
+			m_options(m_acrossIndex, m_acrossOption_recipientsName) = "False"
 		End If
 		SetDirty()
 	End Sub
@@ -776,22 +776,22 @@ ErrHandler:
 	''' </summary>
 	Private Sub UserControl_Terminate()
         m_helpTexts = Nothing
-        m_duplicatesFolderList(0) = Nothing
-        m_duplicatesFolderList(1) = Nothing
-        m_duplicatesFolderList(2) = Nothing
-        m_duplicatesFolderList(3) = Nothing
-        m_duplicatesFolderList(4) = Nothing
-        m_duplicatesFolderList(5) = Nothing
-        m_duplicatesFolderList(6) = Nothing
-        m_duplicatesFolderList(7) = Nothing
-        m_moveToFolderList(0) = Nothing
-        m_moveToFolderList(1) = Nothing
-        m_moveToFolderList(2) = Nothing
-        m_moveToFolderList(3) = Nothing
-        m_moveToFolderList(4) = Nothing
-        m_moveToFolderList(5) = Nothing
-        m_moveToFolderList(6) = Nothing
-        m_moveToFolderList(7) = Nothing
+        m_duplicatesFolderList(m_emailIndex) = Nothing
+        m_duplicatesFolderList(m_contactsIndex) = Nothing
+        m_duplicatesFolderList(m_appointmentsIndex) = Nothing
+        m_duplicatesFolderList(m_tasksIndex) = Nothing
+        m_duplicatesFolderList(m_notesIndex) = Nothing
+        m_duplicatesFolderList(m_journalsIndex) = Nothing
+        m_duplicatesFolderList(m_postsIndex) = Nothing
+        m_duplicatesFolderList(m_acrossIndex) = Nothing
+        m_moveToFolderList(m_emailIndex) = Nothing
+        m_moveToFolderList(m_contactsIndex) = Nothing
+        m_moveToFolderList(m_appointmentsIndex) = Nothing
+        m_moveToFolderList(m_tasksIndex) = Nothing
+        m_moveToFolderList(m_notesIndex) = Nothing
+        m_moveToFolderList(m_journalsIndex) = Nothing
+        m_moveToFolderList(m_postsIndex) = Nothing
+        m_moveToFolderList(m_acrossIndex) = Nothing
         m_duplicatesAcrossFolderList = Nothing
 
         ' After this, SetDirty skips the host notification because m_host is Nothing.

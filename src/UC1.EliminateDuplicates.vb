@@ -19,37 +19,37 @@ Partial Public Class UC1
         Dim sFirst As String
 
         sFirst = ""
-        If (m_options(0, 1) = "True") Then
+        If (m_options(m_emailIndex, m_emailOption_subject) = "True") Then
             fldName = "[Subject]"
             sFirst = SmartAppendSortField(sFirst, fldName)
         End If
 
-        If (m_options(0, 7) = "True") Then
+        If (m_options(m_emailIndex, m_emailOption_receivedTime) = "True") Then
             fldName = "[ReceivedTime]"
             sFirst = SmartAppendSortField(sFirst, fldName)
         End If
 
-        If (m_options(0, 4) = "True") Then
+        If (m_options(m_emailIndex, m_emailOption_senderName) = "True") Then
             fldName = "[SenderName]"
             sFirst = SmartAppendSortField(sFirst, fldName)
         End If
 
-        If (m_options(0, 5) = "True") Then
+        If (m_options(m_emailIndex, m_emailOption_importance) = "True") Then
             fldName = "[Importance]"
             sFirst = SmartAppendSortField(sFirst, fldName)
         End If
 
-        If (m_options(0, 6) = "True") Then
+        If (m_options(m_emailIndex, m_emailOption_sentTime) = "True") Then
             fldName = "[SentOn]"
             sFirst = SmartAppendSortField(sFirst, fldName)
         End If
 
-        If (m_options(0, 8) = "True") Then
+        If (m_options(m_emailIndex, m_emailOption_recipientsName) = "True") Then
             fldName = "[To]"
             sFirst = SmartAppendSortField(sFirst, fldName)
         End If
 
-        If (m_options(0, 2) = "True") Then
+        If (m_options(m_emailIndex, m_emailOption_body) = "True") Then
             fldName = "[Body]"
             sFirst = SmartAppendSortField(sFirst, fldName)
         End If

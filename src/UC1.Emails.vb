@@ -38,9 +38,9 @@ Partial Public Class UC1
 		' otherwise. Columns used: 1 subject, 2 body, 3 attachments, 4 sender, 5 importance, 6
 		' sent time, 7 received time, 8 recipients.
 		If acrossOptionsWanted Then
-			optionsIndex = 7
+			optionsIndex = m_acrossIndex
 		Else
-			optionsIndex = 0
+			optionsIndex = m_emailIndex
 		End If
 		
 		'Make sure these are emails worth processing
@@ -58,7 +58,7 @@ Partial Public Class UC1
 		WriteToLog("EmailEliminateDuplicate", "CanProcess: " & canProcess)
 		If canProcess Then
 			' A flag counts as on only when it is exactly the string "True".
-			If (m_options(optionsIndex, 7) = "True") Then
+			If (m_options(optionsIndex, m_emailOption_receivedTime) = "True") Then
 				lastLineNumber = 102
 				
 				sReportMsg = "Comparing messages: " & vbCrLf & "Received Time: " & duplicatedItem.ReceivedTime & " Subject: " & duplicatedItem.Subject & vbCrLf & "Received Time: " & item.ReceivedTime & " Subject: " & item.Subject
@@ -71,7 +71,7 @@ Partial Public Class UC1
 			' received time to its message once the value is 11 or more. Set it before the
 			' property reads it should cover.
 			lastLineNumber = 106
-			If (m_options(optionsIndex, 1) = "True") Then
+			If (m_options(optionsIndex, m_emailOption_subject) = "True") Then
 				lastLineNumber = 108
 				If item.Subject <> duplicatedItem.Subject Then
 					isDuplicate = False
@@ -83,7 +83,7 @@ Partial Public Class UC1
 			' skips the rest, including the body stripping.
 			If isDuplicate Then
 				lastLineNumber = 11
-				If (m_options(optionsIndex, 7) = "True") Then
+				If (m_options(optionsIndex, m_emailOption_receivedTime) = "True") Then
 					lastLineNumber = 110
 					dtNewer = item.ReceivedTime
 					dtExisting = duplicatedItem.ReceivedTime
@@ -115,7 +115,7 @@ Partial Public Class UC1
 			
 			If isDuplicate Then
 				lastLineNumber = 16
-				If (m_options(optionsIndex, 4) = "True") Then
+				If (m_options(optionsIndex, m_emailOption_senderName) = "True") Then
 					If item.SenderName <> duplicatedItem.SenderName Then
 						WriteToLog("CompareEmail", sReportMsg)
 						WriteToLog("CompareEmail", "Sender names are different")
@@ -126,7 +126,7 @@ Partial Public Class UC1
 			
 			If isDuplicate Then
 				lastLineNumber = 18
-				If (m_options(optionsIndex, 5) = "True") Then
+				If (m_options(optionsIndex, m_emailOption_importance) = "True") Then
 					If item.Importance <> duplicatedItem.Importance Then
 						WriteToLog("CompareEmail", sReportMsg)
 						WriteToLog("CompareEmail", "Importance levels are different")
@@ -137,7 +137,7 @@ Partial Public Class UC1
 			
 			If isDuplicate Then
 				lastLineNumber = 20
-				If (m_options(optionsIndex, 6) = "True") Then
+				If (m_options(optionsIndex, m_emailOption_sentTime) = "True") Then
 					' Math.Abs makes the order of the items irrelevant. For example, 10:00:00 and
 					' 10:00:45 give 45 seconds, which fails when m_compareWithinSeconds is 30.
 					secondsOffset = Math.Abs(DateDiff(DateInterval.Second, item.SentOn, duplicatedItem.SentOn))
@@ -151,7 +151,7 @@ Partial Public Class UC1
 			
 			If isDuplicate Then
 				lastLineNumber = 22
-				If (m_options(optionsIndex, 8) = "True") Then
+				If (m_options(optionsIndex, m_emailOption_recipientsName) = "True") Then
 					' To is read only when both items are MailItem, so Post and Meeting items
 					' always pass this check.
 					If TypeName(duplicatedItem) = "MailItem" And TypeName(item) = "MailItem" Then
@@ -166,7 +166,7 @@ Partial Public Class UC1
 			
 			If isDuplicate Then
 				lastLineNumber = 12
-				If (m_options(optionsIndex, 2) = "True") Then
+				If (m_options(optionsIndex, m_emailOption_body) = "True") Then
 					'Strip out any footers
 					messageBody1 = Strip(item.body)
 					messageBody2 = Strip(duplicatedItem.body)
@@ -181,7 +181,7 @@ Partial Public Class UC1
 			
 			If isDuplicate Then
 				lastLineNumber = 14
-				If (m_options(optionsIndex, 3) = "True") Then
+				If (m_options(optionsIndex, m_emailOption_attachments) = "True") Then
 					If item.Attachments.Count <> duplicatedItem.Attachments.Count Then
 						WriteToLog("CompareEmail", sReportMsg)
 						WriteToLog("CompareEmail", "Attachment counts are different")

@@ -51,7 +51,7 @@ Partial Public Class UC1
           ' Column n of row 5 selects the property to compare: 1 subject, 2 body, 3 attachment
           ' count, 4 categories, 5 start, 6 end, 7 contacts. Only the exact string "True" enables
           ' a check.
-          If (m_options(5, 1) = "True") Then
+          If (m_options(m_journalsIndex, m_journalOption_subject) = "True") Then
             If item.Subject <> duplicatedItem.Subject Then
               delIt = False
               WriteToLog("CompareJournals", "Subjects are different")
@@ -63,7 +63,7 @@ Partial Public Class UC1
           ' lineNum is only a progress marker shown in the error message, and its values do not
           ' follow execution order.
           lineNum = 26
-          If (m_options(5, 2) = "True") Then
+          If (m_options(m_journalsIndex, m_journalOption_body) = "True") Then
             lineNum = 182
             body1 = item.body
             lineNum = 184
@@ -85,7 +85,7 @@ Partial Public Class UC1
 
         If delIt Then
           lineNum = 30
-          If (m_options(5, 3) = "True") Then
+          If (m_options(m_journalsIndex, m_journalOption_attachmentsCount) = "True") Then
             If (item.Attachments.Count <> duplicatedItem.Attachments.Count) Then
               delIt = False
               WriteToLog("CompareJournals", "Attachment counts are different")
@@ -95,7 +95,7 @@ Partial Public Class UC1
 
         If delIt Then
           lineNum = 32
-          If (m_options(5, 4) = "True") Then
+          If (m_options(m_journalsIndex, m_journalOption_categories) = "True") Then
             ' This is a plain string comparison, so the same categories in a different order count
             ' as different.
             If (item.Categories <> duplicatedItem.Categories) Then
@@ -107,7 +107,7 @@ Partial Public Class UC1
 
         If delIt Then
           lineNum = 34
-          If (m_options(5, 5) = "True") Then
+          If (m_options(m_journalsIndex, m_journalOption_start) = "True") Then
             ' The tolerance is inclusive and order-independent. With 30 seconds, 10:00:00 against
             ' 10:00:30 still matches, but 10:00:31 does not.
             secondsDiff = Math.Abs(DateDiff(DateInterval.Second, item.Start, duplicatedItem.Start))
@@ -120,7 +120,7 @@ Partial Public Class UC1
 
         If delIt Then
           lineNum = 36
-          If (m_options(5, 6) = "True") Then
+          If (m_options(m_journalsIndex, m_journalOption_end) = "True") Then
             secondsDiff = Math.Abs(DateDiff(DateInterval.Second, item.End, duplicatedItem.End))
             If secondsDiff > m_compareWithinSeconds Then
               delIt = False
@@ -131,7 +131,7 @@ Partial Public Class UC1
 
         If delIt Then
           lineNum = 38
-          If (m_options(5, 7) = "True") Then
+          If (m_options(m_journalsIndex, m_journalOption_contactNames) = "True") Then
             If item.ContactNames <> duplicatedItem.ContactNames Then
               delIt = False
               WriteToLog("CompareJournals", "Contact names are different")

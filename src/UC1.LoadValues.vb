@@ -32,7 +32,7 @@ Partial Public Class UC1
 
         ' Creating a fresh Collection here, and calling ClearItems below, makes a repeated call
         ' replace the folders from an earlier load instead of appending to them.
-        m_duplicatesFolderList(0) = New Collection
+        m_duplicatesFolderList(m_emailIndex) = New Collection
         lstFolderName1.ColumnHeaders = False
         lstFolderName1.ExtendRightColumn = True ' No need for horiz scroll bar
         lstFolderName1.ClearItems()
@@ -49,7 +49,7 @@ Partial Public Class UC1
             f.StoreId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorEmails", "FolderStoreId" & j, "")
             ' The collection and the list are filled in the same order, so the nth list row and
             ' the nth collection item describe the same folder.
-            m_duplicatesFolderList(0).Add(f)
+            m_duplicatesFolderList(m_emailIndex).Add(f)
             lstFolderName1.AddItem(f.Name)
             ' This clears only the local reference; the folder stays in the collection and its
             ' name in the list.
@@ -67,7 +67,7 @@ Partial Public Class UC1
             "DuplicateEliminatorEmails", "MoveToFolderStoreId", ""))
         ' The text box below reads the same MoveToFolderName key, so on load it matches the name
         ' stored in this folder object.
-        m_moveToFolderList(0) = oMoveToFolder
+        m_moveToFolderList(m_emailIndex) = oMoveToFolder
         oMoveToFolder = Nothing
         txtMoveTo1.Text = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorEmails", "MoveToFolderName", ""))
@@ -90,46 +90,46 @@ Partial Public Class UC1
             "DuplicateEliminatorEmails", "IncludeSubject", "True")
         ' m_options keeps the raw setting text, while only the check box receives the Translate
         ' result. Field slots start at 1, not 0.
-        m_options(0, 1) = h
+        m_options(m_emailIndex, m_emailOption_subject) = h
         chkSubject.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorEmails", "IncludeBody", "True")
-        m_options(0, 2) = h
+        m_options(m_emailIndex, m_emailOption_body) = h
         chkBody.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorEmails", "IncludeAttachmentsCount", "True")
-        m_options(0, 3) = h
+        m_options(m_emailIndex, m_emailOption_attachments) = h
         chkAttachmentsCount.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorEmails", "IncludeSenderName", "True")
-        m_options(0, 4) = h
+        m_options(m_emailIndex, m_emailOption_senderName) = h
         chkSenderName.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorEmails", "IncludeImportance", "True")
-        m_options(0, 5) = h
+        m_options(m_emailIndex, m_emailOption_importance) = h
         chkImportance.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorEmails", "IncludeSentTime", "True")
-        m_options(0, 6) = h
+        m_options(m_emailIndex, m_emailOption_sentTime) = h
         chkSentTime.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorEmails", "IncludeReceivedTime", "True")
-        m_options(0, 7) = h
+        m_options(m_emailIndex, m_emailOption_receivedTime) = h
         chkReceivedTime.CheckState = Translate(h)
 
         ' Recipient names default to off, unlike the other email comparison fields.
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorEmails", "IncludeRecipientsName", "False")
-        m_options(0, 8) = h
+        m_options(m_emailIndex, m_emailOption_recipientsName) = h
         chkRecipientsName.CheckState = Translate(h)
 
-        m_duplicatesFolderList(1) = New Collection
+        m_duplicatesFolderList(m_contactsIndex) = New Collection
         lstFolderName2.ColumnHeaders = False
         lstFolderName2.ExtendRightColumn = True ' No need for horiz scroll bar
         lstFolderName2.ClearItems()
@@ -139,7 +139,7 @@ Partial Public Class UC1
             f.Name = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorContacts", "FolderName" & j, "")
             f.EntryId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorContacts", "FolderEntryId" & j, "")
             f.StoreId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorContacts", "FolderStoreId" & j, "")
-            m_duplicatesFolderList(1).Add(f)
+            m_duplicatesFolderList(m_contactsIndex).Add(f)
             lstFolderName2.AddItem(f.Name)
             f = Nothing
         Next
@@ -151,7 +151,7 @@ Partial Public Class UC1
             "DuplicateEliminatorContacts", "MoveToFolderEntryId", ""))
         oMoveToFolder2.StoreId = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "MoveToFolderStoreId", ""))
-        m_moveToFolderList(1) = oMoveToFolder2
+        m_moveToFolderList(m_contactsIndex) = oMoveToFolder2
         oMoveToFolder2 = Nothing
         txtMoveTo2.Text = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "MoveToFolderName", ""))
@@ -168,70 +168,70 @@ Partial Public Class UC1
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeFirstName", "True")
-        m_options(1, 1) = h
+        m_options(m_contactsIndex, m_contactOption_firstName) = h
         chkFirstName.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeLastName", "True")
         ' Last name goes in slot 11, not 2. The slot number identifies the contact field, not the
         ' order of these reads. FileAs likewise takes slot 12, after MobilePhone in 10.
-        m_options(1, 11) = h
+        m_options(m_contactsIndex, m_contactOption_lastName) = h
         chkLastName.CheckState = Translate(h)
 
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeCompanyName", "True")
-        m_options(1, 2) = h
+        m_options(m_contactsIndex, m_contactOption_companyName) = h
         chkCompanyName.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeBusinessAddress", "True")
-        m_options(1, 3) = h
+        m_options(m_contactsIndex, m_contactOption_businessAddr) = h
         chkBusinessAddress.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeHomeAddress", "True")
-        m_options(1, 4) = h
+        m_options(m_contactsIndex, m_contactOption_homeAddr) = h
         chkHomeAddress.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeBusinessTelephone", "True")
-        m_options(1, 5) = h
+        m_options(m_contactsIndex, m_contactOption_businessPhone) = h
         chkBusinessTelephone.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeBusinessFax", "True")
-        m_options(1, 6) = h
+        m_options(m_contactsIndex, m_contactOption_businessFax) = h
         chkBusinessFax.CheckState = Translate(h)
 
         ' For contacts, notes area, email address, home phone, mobile phone and FileAs default to
         ' off; the remaining contact fields default to on.
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeNotesArea", "False")
-        m_options(1, 7) = h
+        m_options(m_contactsIndex, m_contactOption_notesArea) = h
         chkNotesArea.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeEmailAddress", "False")
-        m_options(1, 8) = h
+        m_options(m_contactsIndex, m_contactOption_email) = h
         chkEmailAddress.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeHomePhone", "False")
-        m_options(1, 9) = h
+        m_options(m_contactsIndex, m_contactOption_homePhone) = h
         chkHomePhone.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeMobilePhone", "False")
-        m_options(1, 10) = h
+        m_options(m_contactsIndex, m_contactOption_mobilePhone) = h
         chkMobilePhone.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorContacts", "IncludeFileAs", "False")
-        m_options(1, 12) = h
+        m_options(m_contactsIndex, m_contactOption_fileAs) = h
         chkFileAs.CheckState = Translate(h)
 
-        m_duplicatesFolderList(2) = New Collection
+        m_duplicatesFolderList(m_appointmentsIndex) = New Collection
         lstFolderName3.ColumnHeaders = False
         lstFolderName3.ExtendRightColumn = True ' No need for horiz scroll bar
         lstFolderName3.ClearItems()
@@ -241,7 +241,7 @@ Partial Public Class UC1
             f.Name = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorAppointments", "FolderName" & j, "")
             f.EntryId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorAppointments", "FolderEntryId" & j, "")
             f.StoreId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorAppointments", "FolderStoreId" & j, "")
-            m_duplicatesFolderList(2).Add(f)
+            m_duplicatesFolderList(m_appointmentsIndex).Add(f)
             lstFolderName3.AddItem(f.Name)
             f = Nothing
         Next
@@ -253,7 +253,7 @@ Partial Public Class UC1
             "DuplicateEliminatorAppointments", "MoveToFolderEntryId", ""))
         oMoveToFolder3.StoreId = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "MoveToFolderStoreId", ""))
-        m_moveToFolderList(2) = oMoveToFolder3
+        m_moveToFolderList(m_appointmentsIndex) = oMoveToFolder3
         oMoveToFolder3 = Nothing
         txtMoveTo3.Text = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "MoveToFolderName", ""))
@@ -270,48 +270,48 @@ Partial Public Class UC1
         ' This reads the same key with the same default as h just above, so slot 1 and the check
         ' box start from the same text. Tasks, notes and journals read their subject key the same
         ' way.
-        m_options(2, 1) = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
+        m_options(m_appointmentsIndex, m_apptOption_subject) = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "IncludeSubject", "True")
         chkAppointmentSubject.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "IncludeLocation", "True")
-        m_options(2, 2) = h
+        m_options(m_appointmentsIndex, m_apptOption_location) = h
         chkLocation.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "IncludeStart", "True")
-        m_options(2, 3) = h
+        m_options(m_appointmentsIndex, m_apptOption_start) = h
         chkStart.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "IncludeEnd", "True")
-        m_options(2, 4) = h
+        m_options(m_appointmentsIndex, m_apptOption_end) = h
         chkEnd.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "IncludeBody", "True")
-        m_options(2, 5) = h
+        m_options(m_appointmentsIndex, m_apptOption_body) = h
         chkAppointmentBody.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "IncludeCategories", "True")
-        m_options(2, 6) = h
+        m_options(m_appointmentsIndex, m_apptOption_categories) = h
         chkCategories.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "IncludeRecurrenceState", "True")
-        m_options(2, 7) = h
+        m_options(m_appointmentsIndex, m_apptOption_recurrenceState) = h
         chkRecurrenceState.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAppointments", "IncludeRequiredAttendees", "True")
-        m_options(2, 8) = h
+        m_options(m_appointmentsIndex, m_apptOption_requiredAttendees) = h
         chkRequiredAttendees.CheckState = Translate(h)
 
         'note "Has Attachments" is deprecated
 
-        m_duplicatesFolderList(3) = New Collection
+        m_duplicatesFolderList(m_tasksIndex) = New Collection
         lstFolderName4.ColumnHeaders = False
         lstFolderName4.ExtendRightColumn = True ' No need for horiz scroll bar
         lstFolderName4.ClearItems()
@@ -321,7 +321,7 @@ Partial Public Class UC1
             f.Name = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorTasks", "FolderName" & j, "")
             f.EntryId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorTasks", "FolderEntryId" & j, "")
             f.StoreId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorTasks", "FolderStoreId" & j, "")
-            m_duplicatesFolderList(3).Add(f)
+            m_duplicatesFolderList(m_tasksIndex).Add(f)
             lstFolderName4.AddItem(f.Name)
             f = Nothing
         Next
@@ -333,7 +333,7 @@ Partial Public Class UC1
             "DuplicateEliminatorTasks", "MoveToFolderEntryId", ""))
         oMoveToFolder4.StoreId = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "MoveToFolderStoreId", ""))
-        m_moveToFolderList(3) = oMoveToFolder4
+        m_moveToFolderList(m_tasksIndex) = oMoveToFolder4
         oMoveToFolder4 = Nothing
         txtMoveTo4.Text = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "MoveToFolderName", ""))
@@ -347,48 +347,48 @@ Partial Public Class UC1
         End If
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludeSubject", "True")
-        m_options(3, 1) = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
+        m_options(m_tasksIndex, m_taskOption_subject) = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludeSubject", "True")
         chkTaskSubject.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludeDueDate", "True")
-        m_options(3, 2) = h
+        m_options(m_tasksIndex, m_taskOption_dueDate) = h
         chkTaskDueDate.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludeStartDate", "True")
-        m_options(3, 3) = h
+        m_options(m_tasksIndex, m_taskOption_startDate) = h
         chkTaskStartDate.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludeStatus", "True")
-        m_options(3, 4) = h
+        m_options(m_tasksIndex, m_taskOption_status) = h
         chkTaskStatus.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludeImportance", "True")
-        m_options(3, 5) = h
+        m_options(m_tasksIndex, m_taskOption_importance) = h
         chkTaskImportance.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludePercentComplete", "True")
-        m_options(3, 6) = h
+        m_options(m_tasksIndex, m_taskOption_percentComplete) = h
         chkTaskPercentComplete.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludeOwner", "True")
-        m_options(3, 7) = h
+        m_options(m_tasksIndex, m_taskOption_owner) = h
         chkTaskOwner.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorTasks", "IncludeBody", "True")
-        m_options(3, 8) = h
+        m_options(m_tasksIndex, m_taskOption_body) = h
         chkTaskBody.CheckState = Translate(h)
 
         'note "HasAttachments" is deprecated
 
-        m_duplicatesFolderList(4) = New Collection
+        m_duplicatesFolderList(m_notesIndex) = New Collection
         lstFolderName5.ColumnHeaders = False
         lstFolderName5.ExtendRightColumn = True ' No need for horiz scroll bar
         lstFolderName5.ClearItems()
@@ -398,7 +398,7 @@ Partial Public Class UC1
             f.Name = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorNotes", "FolderName" & j, "")
             f.EntryId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorNotes", "FolderEntryId" & j, "")
             f.StoreId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorNotes", "FolderStoreId" & j, "")
-            m_duplicatesFolderList(4).Add(f)
+            m_duplicatesFolderList(m_notesIndex).Add(f)
             lstFolderName5.AddItem(f.Name)
             f = Nothing
         Next
@@ -410,7 +410,7 @@ Partial Public Class UC1
             "DuplicateEliminatorNotes", "MoveToFolderEntryId", ""))
         oMoveToFolder5.StoreId = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorNotes", "MoveToFolderStoreId", ""))
-        m_moveToFolderList(4) = oMoveToFolder5
+        m_moveToFolderList(m_notesIndex) = oMoveToFolder5
         oMoveToFolder5 = Nothing
         txtMoveTo5.Text = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorNotes", "MoveToFolderName", ""))
@@ -424,21 +424,21 @@ Partial Public Class UC1
         End If
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorNotes", "IncludeSubject", "True")
-        m_options(4, 1) = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
+        m_options(m_notesIndex, m_noteOption_subject) = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorNotes", "IncludeSubject", "True")
         chkNoteSubject.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorNotes", "IncludeColor", "True")
-        m_options(4, 2) = h
+        m_options(m_notesIndex, m_noteOption_color) = h
         chkNoteColor.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorNotes", "IncludeBody", "True")
-        m_options(4, 3) = h
+        m_options(m_notesIndex, m_noteOption_body) = h
         chkNoteBody.CheckState = Translate(h)
 
-        m_duplicatesFolderList(5) = New Collection
+        m_duplicatesFolderList(m_journalsIndex) = New Collection
         lstFolderName6.ColumnHeaders = False
         lstFolderName6.ExtendRightColumn = True ' No need for horiz scroll bar
         lstFolderName6.ClearItems()
@@ -448,7 +448,7 @@ Partial Public Class UC1
             f.Name = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorJournals", "FolderName" & j, "")
             f.EntryId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorJournals", "FolderEntryId" & j, "")
             f.StoreId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorJournals", "FolderStoreId" & j, "")
-            m_duplicatesFolderList(5).Add(f)
+            m_duplicatesFolderList(m_journalsIndex).Add(f)
             lstFolderName6.AddItem(f.Name)
             f = Nothing
         Next
@@ -460,7 +460,7 @@ Partial Public Class UC1
             "DuplicateEliminatorJournals", "MoveToFolderEntryId", ""))
         oMoveToFolder6.StoreId = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "MoveToFolderStoreId", ""))
-        m_moveToFolderList(5) = oMoveToFolder6
+        m_moveToFolderList(m_journalsIndex) = oMoveToFolder6
         oMoveToFolder6 = Nothing
         txtMoveTo6.Text = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "MoveToFolderName", ""))
@@ -475,42 +475,42 @@ Partial Public Class UC1
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "IncludeSubject", "True")
-        m_options(5, 1) = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
+        m_options(m_journalsIndex, m_journalOption_subject) = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "IncludeSubject", "True")
         chkJournalSubject.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "IncludeBody", "True")
-        m_options(5, 2) = h
+        m_options(m_journalsIndex, m_journalOption_body) = h
         chkJournalBody.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "IncludeAttachmentsCount", "True")
-        m_options(5, 3) = h
+        m_options(m_journalsIndex, m_journalOption_attachmentsCount) = h
         chkJournalAttachmentsCount.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "IncludeCategories", "True")
-        m_options(5, 4) = h
+        m_options(m_journalsIndex, m_journalOption_categories) = h
         chkJournalCategories.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "IncludeStart", "True")
-        m_options(5, 5) = h
+        m_options(m_journalsIndex, m_journalOption_start) = h
         chkJournalStart.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "IncludeEnd", "True")
-        m_options(5, 6) = h
+        m_options(m_journalsIndex, m_journalOption_end) = h
         chkJournalEnd.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorJournals", "IncludeContactNames", "True")
-        m_options(5, 7) = h
+        m_options(m_journalsIndex, m_journalOption_contactNames) = h
         chkJournalContactNames.CheckState = Translate(h)
 
 
-        m_duplicatesFolderList(6) = New Collection
+        m_duplicatesFolderList(m_postsIndex) = New Collection
         lstFolderName7.ColumnHeaders = False
         lstFolderName7.ExtendRightColumn = True ' No need for horiz scroll bar
         lstFolderName7.ClearItems()
@@ -520,7 +520,7 @@ Partial Public Class UC1
             f.Name = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorPosts", "FolderName" & j, "")
             f.EntryId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorPosts", "FolderEntryId" & j, "")
             f.StoreId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorPosts", "FolderStoreId" & j, "")
-            m_duplicatesFolderList(6).Add(f)
+            m_duplicatesFolderList(m_postsIndex).Add(f)
             lstFolderName7.AddItem(f.Name)
             f = Nothing
         Next
@@ -532,7 +532,7 @@ Partial Public Class UC1
             "DuplicateEliminatorPosts", "MoveToFolderEntryId", ""))
         oMoveToFolder7.StoreId = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "MoveToFolderStoreId", ""))
-        m_moveToFolderList(6) = oMoveToFolder7
+        m_moveToFolderList(m_postsIndex) = oMoveToFolder7
         oMoveToFolder7 = Nothing
         txtMoveTo7.Text = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "MoveToFolderName", ""))
@@ -549,42 +549,42 @@ Partial Public Class UC1
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "IncludeSubject", "True")
-        m_options(6, 1) = h
+        m_options(m_postsIndex, m_postOption_subject) = h
         chkPostSubject.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "IncludeBody", "True")
-        m_options(6, 2) = h
+        m_options(m_postsIndex, m_postOption_body) = h
         chkPostBody.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "IncludeAttachmentsCount", "True")
-        m_options(6, 3) = h
+        m_options(m_postsIndex, m_postOption_attachmentsCount) = h
         chkPostAttachmentsCount.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "IncludeSenderName", "True")
-        m_options(6, 4) = h
+        m_options(m_postsIndex, m_postOption_senderName) = h
         chkPostSenderName.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "IncludeImportance", "True")
-        m_options(6, 5) = h
+        m_options(m_postsIndex, m_postOption_importance) = h
         chkPostImportance.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "IncludeSentTime", "True")
-        m_options(6, 6) = h
+        m_options(m_postsIndex, m_postOption_sentTime) = h
         chkPostSentTime.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorPosts", "IncludeReceivedTime", "True")
-        m_options(6, 7) = h
+        m_options(m_postsIndex, m_postOption_receivedTime) = h
         chkPostReceivedTime.CheckState = Translate(h)
 
         'Loads across-folder duplicates, which are really across COMBINATIONS of folders.
 
-        m_duplicatesFolderList(7) = New Collection
+        m_duplicatesFolderList(m_acrossIndex) = New Collection
         lstFolderName8.ColumnHeaders = False
         lstFolderName8.ExtendRightColumn = True ' No need for horiz scroll bar
         lstFolderName8.ClearItems()
@@ -594,7 +594,7 @@ Partial Public Class UC1
             f.Name = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorAcross", "FolderName" & j, "")
             f.EntryId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorAcross", "FolderEntryId" & j, "")
             f.StoreId = GetSetting(CYSUtil.YSUtil_GetAppTitle, "DuplicateEliminatorAcross", "FolderStoreId" & j, "")
-            m_duplicatesFolderList(7).Add(f)
+            m_duplicatesFolderList(m_acrossIndex).Add(f)
             lstFolderName8.AddItem(f.Name)
             f = Nothing
         Next
@@ -630,7 +630,7 @@ Partial Public Class UC1
             "DuplicateEliminatorAcross", "MoveToFolderStoreId", ""))
         ' The across tab uses index 7 for its move-to folder, sharing that index with the
         ' combination folder list.
-        m_moveToFolderList(7) = oMoveToFolder8
+        m_moveToFolderList(m_acrossIndex) = oMoveToFolder8
         oMoveToFolder8 = Nothing
         txtMoveTo8.Text = CStr(GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "MoveToFolderName", ""))
@@ -647,44 +647,44 @@ Partial Public Class UC1
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "IncludeSubject", "True")
-        m_options(7, 1) = h
+        m_options(m_acrossIndex, m_acrossOption_subject) = h
         chkAcrossSubject.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "IncludeBody", "True")
-        m_options(7, 2) = h
+        m_options(m_acrossIndex, m_acrossOption_body) = h
         chkAcrossBody.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "IncludeAttachmentsCount", "True")
-        m_options(7, 3) = h
+        m_options(m_acrossIndex, m_acrossOption_attachmentsCount) = h
         chkAcrossAttachmentsCount.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "IncludeSenderName", "True")
-        m_options(7, 4) = h
+        m_options(m_acrossIndex, m_acrossOption_senderName) = h
         chkAcrossSenderName.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "IncludeImportance", "True")
-        m_options(7, 5) = h
+        m_options(m_acrossIndex, m_acrossOption_importance) = h
         chkAcrossImportance.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "IncludeSentTime", "True")
-        m_options(7, 6) = h
+        m_options(m_acrossIndex, m_acrossOption_sentTime) = h
         chkAcrossSentTime.CheckState = Translate(h)
 
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "IncludeReceivedTime", "True")
-        m_options(7, 7) = h
+        m_options(m_acrossIndex, m_acrossOption_receivedTime) = h
         chkAcrossReceivedTime.CheckState = Translate(h)
 
         ' As on the email tab, recipient names default to off while the other across fields
         ' default to on.
         h = GetSetting(CYSUtil.YSUtil_GetAppTitle, _
             "DuplicateEliminatorAcross", "IncludeRecipientsName", "False")
-        m_options(7, 8) = h
+        m_options(m_acrossIndex, m_acrossOption_recipientsName) = h
         chkAcrossRecipientsName.CheckState = Translate(h)
 
         ' Selects the first visible tab among pages 0 to 7. If none is visible, the current

@@ -42,7 +42,7 @@ Partial Public Class UC1
                 ' The options hold text, so only the exact string "True" enables a check. Columns
                 ' 1 to 8 of row 3 select subject, due date, start date, status, importance,
                 ' percent complete, owner and body.
-                If m_options(3, 1) = "True" Then
+                If m_options(m_tasksIndex, m_taskOption_subject) = "True" Then
                     If item.Subject <> duplicatedItem.Subject Then
                         result = False
                         WriteToLog("CompareTasks", "Subjects are different")
@@ -52,7 +52,7 @@ Partial Public Class UC1
 
             If result Then
                 mlii_LastLineNumber = 14
-                If m_options(3, 2) = "True" Then
+                If m_options(m_tasksIndex, m_taskOption_dueDate) = "True" Then
                     If item.DueDate <> duplicatedItem.DueDate Then
                         result = False
                         WriteToLog("CompareTasks", "DueDates are different: " & item.DueDate & "; " & duplicatedItem.DueDate)
@@ -62,7 +62,7 @@ Partial Public Class UC1
 
             If result Then
                 mlii_LastLineNumber = 16
-                If m_options(3, 3) = "True" Then
+                If m_options(m_tasksIndex, m_taskOption_startDate) = "True" Then
                     ' Start dates only need to fall within m_compareWithinSeconds of each other,
                     ' and either order gives the same gap. For example, 10:00:00 and 10:00:45
                     ' differ by 45 seconds and still match when the limit is 60.
@@ -76,7 +76,7 @@ Partial Public Class UC1
 
             If result Then
                 mlii_LastLineNumber = 18
-                If m_options(3, 4) = "True" Then
+                If m_options(m_tasksIndex, m_taskOption_status) = "True" Then
                     If item.Status <> duplicatedItem.Status Then
                         result = False
                         WriteToLog("CompareTasks", "Statuses are different")
@@ -86,7 +86,7 @@ Partial Public Class UC1
 
             If result Then
                 mlii_LastLineNumber = 20
-                If m_options(3, 5) = "True" Then
+                If m_options(m_tasksIndex, m_taskOption_importance) = "True" Then
                     If item.Importance <> duplicatedItem.Importance Then
                         result = False
                         WriteToLog("CompareTasks", "Importance are different")
@@ -96,7 +96,7 @@ Partial Public Class UC1
 
             If result Then
                 mlii_LastLineNumber = 22
-                If m_options(3, 6) = "True" Then
+                If m_options(m_tasksIndex, m_taskOption_percentComplete) = "True" Then
                     If item.PercentComplete <> duplicatedItem.PercentComplete Then
                         result = False
                         WriteToLog("CompareTasks", "PercentCompletes are different")
@@ -106,7 +106,7 @@ Partial Public Class UC1
 
             If result Then
                 mlii_LastLineNumber = 24
-                If m_options(3, 7) = "True" Then
+                If m_options(m_tasksIndex, m_taskOption_owner) = "True" Then
                     If item.Owner <> duplicatedItem.Owner Then
                         result = False
                         WriteToLog("CompareTasks", "Owners are different")
@@ -116,7 +116,7 @@ Partial Public Class UC1
 
             If result Then
                 mlii_LastLineNumber = 26
-                If m_options(3, 8) = "True" Then
+                If m_options(m_tasksIndex, m_taskOption_body) = "True" Then
                     mlii_LastLineNumber = 182
                     Dim item1 As String = item.body
                     mlii_LastLineNumber = 184
@@ -196,7 +196,7 @@ TaskEliminateDuplicate_Error:
                 mlii_LastLineNumber = 12
                 ' Columns 1 to 3 of row 4 select subject, color and body. Each is checked only
                 ' while the earlier enabled fields have matched.
-                If m_options(4, 1) = "True" Then
+                If m_options(m_notesIndex, m_noteOption_subject) = "True" Then
                     If item.Subject <> duplicatedItem.Subject Then
                         result = False
                         WriteToLog("CompareNotes", "Subjects are different")
@@ -205,7 +205,7 @@ TaskEliminateDuplicate_Error:
             End If
             If result Then
                 mlii_LastLineNumber = 12
-                If m_options(4, 2) = "True" Then
+                If m_options(m_notesIndex, m_noteOption_color) = "True" Then
                     If item.Color <> duplicatedItem.Color Then
                         result = False
                         WriteToLog("CompareNotes", "Colors are different")
@@ -215,7 +215,7 @@ TaskEliminateDuplicate_Error:
 
             If result Then
                 mlii_LastLineNumber = 26
-                If m_options(4, 3) = "True" Then
+                If m_options(m_notesIndex, m_noteOption_body) = "True" Then
                     mlii_LastLineNumber = 182
                     Dim item1 As String = item.body
                     mlii_LastLineNumber = 184
