@@ -169,7 +169,7 @@ bye:
 
     Private Sub cmdChooseFolder_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdChooseFolder1.Click, cmdChooseFolder2.Click, cmdChooseFolder3.Click, cmdChooseFolder4.Click, cmdChooseFolder5.Click, cmdChooseFolder6.Click, cmdChooseFolder7.Click, cmdChooseFolder8.Click
         On Error GoTo bye
-        Dim myOlC1App As Outlook.Application = m_host.OutlookApplication
+        Dim myOlApp As Outlook.Application = m_host.OutlookApplication
         Dim myOlNameSpace As Outlook.NameSpace
         Dim myOlFolder As Outlook.MAPIFolder
         Dim newFolderList As New Collection
@@ -177,7 +177,7 @@ bye:
         Dim idx As Integer
         Dim lst As C1.Win.C1List.C1List
 
-        myOlNameSpace = myOlC1App.GetNamespace("MAPI")
+        myOlNameSpace = myOlApp.GetNamespace("MAPI")
         ' PickFolder returns Nothing when the user cancels, which leaves the tab's folder list and
         ' the dirty flag unchanged.
         myOlFolder = myOlNameSpace.PickFolder
@@ -220,7 +220,7 @@ bye:
         newFolderList = Nothing
         myOlFolder = Nothing
         myOlNameSpace = Nothing
-        myOlC1App = Nothing
+        myOlApp = Nothing
         Exit Sub
 
 bye:
@@ -278,13 +278,13 @@ bye:
 
     Private Sub cmdAcrossDuplicateFolders_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdAcrossDuplicateFolders.Click
         On Error GoTo bye
-        Dim myOlC1App As Outlook.Application = m_host.OutlookApplication
+        Dim myOlApp As Outlook.Application = m_host.OutlookApplication
         Dim myOlNameSpace As Outlook.NameSpace
         Dim myOlFolder As Outlook.MAPIFolder
         Dim newFolderList As New Collection
         Dim folderObject As CFolder
 
-        myOlNameSpace = myOlC1App.GetNamespace("MAPI")
+        myOlNameSpace = myOlApp.GetNamespace("MAPI")
         myOlFolder = myOlNameSpace.PickFolder
         If myOlFolder IsNot Nothing Then
             lstAcrossFolderName.ClearItems()
@@ -306,7 +306,7 @@ bye:
         newFolderList = Nothing
         myOlFolder = Nothing
         myOlNameSpace = Nothing
-        myOlC1App = Nothing
+        myOlApp = Nothing
         Exit Sub
 
 bye:
@@ -387,13 +387,13 @@ bye:
             optDelete = optDelete8
             btn = cmdMoveTo8
         End If
-        Dim myOlC1App As Outlook.Application = m_host.OutlookApplication
+        Dim myOlApp As Outlook.Application = m_host.OutlookApplication
         Dim myOlNameSpace As Outlook.NameSpace
         Dim myOlFolder As Outlook.MAPIFolder
         Dim folderObject As CFolder
         Dim ans As MsgBoxResult
 
-        myOlNameSpace = myOlC1App.GetNamespace("MAPI")
+        myOlNameSpace = myOlApp.GetNamespace("MAPI")
         myOlFolder = myOlNameSpace.PickFolder
         If myOlFolder IsNot Nothing Then
             ' Each tab expects a folder of its own item type: 0 mail, 1 contacts, 2 appointments,
@@ -408,7 +408,7 @@ bye:
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
-                        myOlC1App = Nothing
+                        myOlApp = Nothing
                         Exit Sub
                     End If
                 End If
@@ -418,7 +418,7 @@ bye:
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
-                        myOlC1App = Nothing
+                        myOlApp = Nothing
                         Exit Sub
                     End If
                 End If
@@ -428,7 +428,7 @@ bye:
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
-                        myOlC1App = Nothing
+                        myOlApp = Nothing
                         Exit Sub
                     End If
                 End If
@@ -438,7 +438,7 @@ bye:
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
-                        myOlC1App = Nothing
+                        myOlApp = Nothing
                         Exit Sub
                     End If
                 End If
@@ -448,7 +448,7 @@ bye:
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
-                        myOlC1App = Nothing
+                        myOlApp = Nothing
                         Exit Sub
                     End If
                 End If
@@ -458,7 +458,7 @@ bye:
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
-                        myOlC1App = Nothing
+                        myOlApp = Nothing
                         Exit Sub
                     End If
                 End If
@@ -468,7 +468,7 @@ bye:
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
-                        myOlC1App = Nothing
+                        myOlApp = Nothing
                         Exit Sub
                     End If
                 End If
@@ -478,7 +478,7 @@ bye:
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
-                        myOlC1App = Nothing
+                        myOlApp = Nothing
                         Exit Sub
                     End If
                 End If
@@ -502,7 +502,7 @@ bye:
         btn.Focus()
         myOlFolder = Nothing
         myOlNameSpace = Nothing
-        myOlC1App = Nothing
+        myOlApp = Nothing
     End Sub
 
     Private Function Strip(ByRef body As String) As String

@@ -97,7 +97,7 @@ Partial Public Class UC1
 
         Dim moveToTextBox As C1.Win.C1Input.C1TextBox
         Dim deleteButton As C1.Win.C1Input.C1Button
-        Dim moveOption As RadioButton
+        Dim deleteOption As RadioButton
         Dim localizedFolderName As C1.Win.C1SuperTooltip.C1SuperLabel
 
         Dim foldersCount As Integer
@@ -112,42 +112,42 @@ Partial Public Class UC1
         If tab = 0 Then
             moveToTextBox = txtMoveTo1
             deleteButton = cmdDelete1
-            moveOption = optDelete1
+            deleteOption = optDelete1
             localizedFolderName = lblFolderName1
         ElseIf tab = 1 Then
             moveToTextBox = txtMoveTo2
             deleteButton = cmdDelete2
-            moveOption = optDelete2
+            deleteOption = optDelete2
             localizedFolderName = lblFolderName2
         ElseIf tab = 2 Then
             moveToTextBox = txtMoveTo3
             deleteButton = cmdDelete3
-            moveOption = optDelete3
+            deleteOption = optDelete3
             localizedFolderName = lblFolderName3
         ElseIf tab = 3 Then
             moveToTextBox = txtMoveTo4
             deleteButton = cmdDelete4
-            moveOption = optDelete4
+            deleteOption = optDelete4
             localizedFolderName = lblFolderName4
         ElseIf tab = 4 Then
             moveToTextBox = txtMoveTo5
             deleteButton = cmdDelete5
-            moveOption = optDelete5
+            deleteOption = optDelete5
             localizedFolderName = lblFolderName5
         ElseIf tab = 5 Then
             moveToTextBox = txtMoveTo6
             deleteButton = cmdDelete6
-            moveOption = optDelete6
+            deleteOption = optDelete6
             localizedFolderName = lblFolderName6
         ElseIf tab = 6 Then
             moveToTextBox = txtMoveTo7
             deleteButton = cmdDelete7
-            moveOption = optDelete7
+            deleteOption = optDelete7
             localizedFolderName = lblFolderName7
         ElseIf tab = 7 Then
             moveToTextBox = txtMoveTo8
             deleteButton = cmdDelete8
-            moveOption = optDelete8
+            deleteOption = optDelete8
             localizedFolderName = lblFolderName8
         End If
 
@@ -161,7 +161,7 @@ Partial Public Class UC1
         engine = m_host.engine
         ' optDelete checked means delete. Otherwise the items are moved, which needs a folder that
         ' resolves.
-        If Not moveOption.Checked Then
+        If Not deleteOption.Checked Then
             Dim moveToFolderInfo As CFolder
 
             ' A folder picked in this session for this type comes first. If there is none, the

@@ -36,9 +36,9 @@ On Error GoTo ProcError
     Dim keepChecking As Boolean
     Dim startingLen As Integer
     Dim searchLen As Integer
-    Dim campLoop As Integer
+    Dim folderItemType As Integer
     Dim x As Integer
-    Dim reportTitle As String
+    Dim strSort As String
     Dim progressText As String
 
     With CType(m_host.engine, ElnetoInterfaceEngine.IEngineAPI)
@@ -72,8 +72,8 @@ On Error GoTo ProcError
       WriteToLog("EliminateDuplicatesAcrossFolders", "Compare Times Within: " & m_compareWithinSeconds)
 
       intD = 4
-      reportTitle = "[Subject], [SenderName]"
-      If reportTitle = "" Then
+      strSort = "[Subject], [SenderName]"
+      If strSort = "" Then
         MsgBox(YSUtil_GetHelpForControl(m_langStrings, 107) & vbCrLf & YSUtil_GetHelpForControl(m_langStrings, 108), MsgBoxStyle.OkOnly, YSUtil_GetHelpForControl(m_langStrings, 104))
         EliminateDuplicatesAcrossFolders = -1
         Cursor.Current = Cursors.Default
@@ -84,15 +84,15 @@ On Error GoTo ProcError
       ' Sort applies only to this Items object, so the sorted collections are kept in variables
       ' and indexed, not re-read from the folder.
       myDuplicatedItems = olFolder.Items
-      myDuplicatedItems.Sort(reportTitle)
+      myDuplicatedItems.Sort(strSort)
       intD = 7
       myDeletedItems = olCompareAgainstFolder.Items
-      myDeletedItems.Sort(reportTitle)
+      myDeletedItems.Sort(strSort)
 
       If olFolder.DefaultItemType = Outlook.OlItemType.olPostItem Then
-        campLoop = Outlook.OlItemType.olPostItem
+        folderItemType = Outlook.OlItemType.olPostItem
       Else
-        campLoop = Outlook.OlItemType.olMailItem
+        folderItemType = Outlook.OlItemType.olMailItem
       End If
       duplicatedCount = 0
       keepChecking = True
@@ -117,7 +117,7 @@ On Error GoTo ProcError
           DuplicatedItem = myDeletedItems(k)
           If DuplicatedItem Is Nothing Then
             WriteToLog("EliminateDuplicatesAcrossFolders", "Typename(DuplicatedItem): Nothing (skipping index: " & k & ")")
-            GoTo NextCampaign
+            GoTo NextCompareItem
           End If
 
           ' The inner bound is the folder's count now, so items removed in an earlier pass are not
@@ -191,7 +191,7 @@ On Error GoTo ProcError
           YSUtil_DestroyComObject(DuplicatedItem)
           DuplicatedItem = Nothing
 
-NextCampaign:
+NextCompareItem:
         Next k
       End If
     End If

@@ -45,15 +45,15 @@ Partial Public Class UC1
             If Value = True Then
 
                 Dim EngineObj As IEngineAPI
-                Dim strGargage As String
+                Dim reply As String
                 ' The engine is asked only when enabling. The host's Engine must implement
                 ' IEngineAPI, or CType throws InvalidCastException.
                 EngineObj = CType(m_host.Engine, IEngineAPI)
                 'Bundle of all Dupe elim props
-                strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorBundle")
+                reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorBundle")
                 ' The reply must be exactly "True", case-sensitive; any other reply, including
                 ' "true" or Nothing, leaves these tabs hidden.
-                If strGargage = "True" Then
+                If reply = "True" Then
                     Me.vsIndexTab1.TabPages(0).TabVisible = True
                     Me.vsIndexTab1.TabPages(1).TabVisible = True
                     Me.vsIndexTab1.TabPages(2).TabVisible = True
@@ -65,60 +65,60 @@ Partial Public Class UC1
                     Me.vsIndexTab1.SelectedIndex = 0
                 Else
                     'Email Dupe elim props
-                    strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorEmails")
+                    reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorEmails")
                     ' Each licence check runs on its own, so several tabs can show. A later grant
                     ' overrides SelectedIndex, so the last licensed tab in this order ends up
                     ' selected: with Emails and Tasks granted, index 3 is selected.
-                    If strGargage = "True" Then
+                    If reply = "True" Then
                         Me.vsIndexTab1.TabPages(0).TabVisible = True
                         Me.vsIndexTab1.TabPages(0).TabForeColorSelected = Color.Black
                         Me.vsIndexTab1.SelectedIndex = 0
                     End If
                     'Contact DupeElim properties
-                    strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorContacts")
-                    If strGargage = "True" Then
+                    reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorContacts")
+                    If reply = "True" Then
                         Me.vsIndexTab1.TabPages(1).TabVisible = True
                         Me.vsIndexTab1.TabPages(0).TabForeColorSelected = Color.Black
                         Me.vsIndexTab1.SelectedIndex = 1
                     End If
                     'Appointment DupeElim properties
-                    strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorAppointments")
-                    If strGargage = "True" Then
+                    reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorAppointments")
+                    If reply = "True" Then
                         Me.vsIndexTab1.TabPages(2).TabVisible = True
                         Me.vsIndexTab1.TabPages(0).TabForeColorSelected = Color.Black
                         Me.vsIndexTab1.SelectedIndex = 2
                     End If
                     ' Task DupeElim properties
-                    strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorTasks")
-                    If strGargage = "True" Then
+                    reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorTasks")
+                    If reply = "True" Then
                         Me.vsIndexTab1.TabPages(3).TabVisible = True
                         Me.vsIndexTab1.TabPages(0).TabForeColorSelected = Color.Black
                         Me.vsIndexTab1.SelectedIndex = 3
                     End If
                     'Note DupeElim properties
-                    strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorNotes")
-                    If strGargage = "True" Then
+                    reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorNotes")
+                    If reply = "True" Then
                         Me.vsIndexTab1.TabPages(4).TabVisible = True
                         Me.vsIndexTab1.TabPages(0).TabForeColorSelected = Color.Black
                         Me.vsIndexTab1.SelectedIndex = 4
                     End If
                     'JornalEntry DupeElim properties
-                    strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorJournals")
-                    If strGargage = "True" Then
+                    reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorJournals")
+                    If reply = "True" Then
                         Me.vsIndexTab1.TabPages(5).TabVisible = True
                         Me.vsIndexTab1.TabPages(0).TabForeColorSelected = Color.Black
                         Me.vsIndexTab1.SelectedIndex = 5
                     End If
                     'Posting DupeElim properties
-                    strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorPosts")
-                    If strGargage = "True" Then
+                    reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorPosts")
+                    If reply = "True" Then
                         Me.vsIndexTab1.TabPages(6).TabVisible = True
                         Me.vsIndexTab1.TabPages(0).TabForeColorSelected = Color.Black
                         Me.vsIndexTab1.SelectedIndex = 6
                     End If
                     'DupeElim Across Menu Options
-                    strGargage = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorAcross")
-                    If strGargage = "True" Then
+                    reply = EngineObj.YSSendMessageToModule("DupElim", "DuplicateEliminatorAcross")
+                    If reply = "True" Then
                         Me.vsIndexTab1.TabPages(7).TabVisible = True
                         Me.vsIndexTab1.TabPages(0).TabForeColorSelected = Color.Black
                         Me.vsIndexTab1.SelectedIndex = 7

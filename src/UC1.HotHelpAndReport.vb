@@ -74,7 +74,7 @@ Partial Public Class UC1
         WriteToReport = False
 
         Dim filePath As String
-        Dim hNewPinFile As Short
+        Dim fileNumber As Short
         Dim CommonAppData As Boolean = False
 
         ' reportName is joined to the folder path with no separator added here.
@@ -82,17 +82,17 @@ Partial Public Class UC1
         If Not appendWanted Then
             ' Output mode creates the file or truncates an existing one, so the report starts
             ' empty.
-            hNewPinFile = FreeFile()
-            FileOpen(hNewPinFile, filePath, OpenMode.Output)
+            fileNumber = FreeFile()
+            FileOpen(fileNumber, filePath, OpenMode.Output)
         Else
             ' Append mode creates the file if it is missing, then adds to its end.
-            hNewPinFile = FreeFile()
-            FileOpen(hNewPinFile, filePath, OpenMode.Append)
+            fileNumber = FreeFile()
+            FileOpen(fileNumber, filePath, OpenMode.Append)
         End If
 
         ' PrintLine ends the text with a line break, so each call adds at least one whole line.
-        PrintLine(hNewPinFile, reportMsg)
-        FileClose(hNewPinFile)
+        PrintLine(fileNumber, reportMsg)
+        FileClose(fileNumber)
 
         WriteToReport = True
         Exit Function
@@ -103,7 +103,7 @@ ErrorHandler:
         ErrMsg = "Error occurred.  Reason: " & Err.Description & "; Report Path: " & filePath
         ' m_section supplies the caption prefix, so it should be set before any report is written.
         CYSUtil.YSUtil_MsgBox(ErrMsg, 0, m_section & ".WriteToReport")
-        FileClose(hNewPinFile)
+        FileClose(fileNumber)
         Err.Clear()
     End Function
 

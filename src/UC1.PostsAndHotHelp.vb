@@ -29,35 +29,35 @@ Partial Public Class UC1
 
         ' Picks the m_options row that holds this mode's criteria flags. Columns 1 to 7 are
         ' compared with the string "True".
-        Dim offset As Integer
+        Dim optionsIndex As Integer
         If acrossOptionsWanted Then
-            offset = m_acrossIndex
+            optionsIndex = m_acrossIndex
         Else
-            offset = m_postsIndex
+            optionsIndex = m_postsIndex
         End If
 
         ' The error handler reads lineNumber. Below 10 it reports only the types, at 10 it adds
         ' the subject, and from 11 on it also adds the received time.
         lineNumber = 10
-        Dim identicalFlag As Boolean = False
+        Dim canProcess As Boolean = False
         If TypeName(item) = "PostItem" Or TypeName(item) = "MailItem" Then
-            identicalFlag = True
+            canProcess = True
         End If
 
-        If identicalFlag Then
+        If canProcess Then
 
-            identicalFlag = False
+            canProcess = False
             If TypeName(duplicatedItem) = "PostItem" Or TypeName(duplicatedItem) = "MailItem" Then
-                identicalFlag = True
+                canProcess = True
             End If
 
         End If
 
-        If identicalFlag Then
+        If canProcess Then
 
             ' Column 6 picks sent or received time for the log text. The same flag also turns on
             ' the sent-time check further down.
-            If m_options(offset, m_postOption_sentTime) = "True" Then
+            If m_options(optionsIndex, m_postOption_sentTime) = "True" Then
                 ' compare sent date/time instead of received date/time
                 lineNumber = 12
                 logEntry = "Comparing messages: " & vbCrLf & "Sent Time: " & duplicatedItem.SentOn & " Subject: " & duplicatedItem.Subject & vbCrLf & "Sent Time: " & item.SentOn & " Subject: " & item.Subject
@@ -67,7 +67,7 @@ Partial Public Class UC1
             End If
 
             lineNumber = 16
-            If m_options(offset, m_postOption_subject) = "True" Then
+            If m_options(optionsIndex, m_postOption_subject) = "True" Then
                 ' only eliminate item with same Subject
                 If item.subject <> duplicatedItem.Subject Then
                     identical = False
@@ -78,7 +78,7 @@ Partial Public Class UC1
             ' is logged per pair.
             If identical Then
                 lineNumber = 18
-                If m_options(offset, m_postOption_receivedTime) = "True" Then
+                If m_options(optionsIndex, m_postOption_receivedTime) = "True" Then
                     ' only eliminate items received within delta seconds
                     Dim secondsDifference As Integer
                     ' Absolute difference, so the order of the items does not matter. For example,
@@ -96,7 +96,7 @@ Partial Public Class UC1
 
             If identical Then
                 lineNumber = 20
-                If m_options(offset, m_postOption_senderName) = "True" Then
+                If m_options(optionsIndex, m_postOption_senderName) = "True" Then
                     ' sender must be the same to eliminate duplicate
                     If item.SenderName <> duplicatedItem.SenderName Then
                         WriteToLog("ComparePost", logEntry)
@@ -108,7 +108,7 @@ Partial Public Class UC1
 
             If identical Then
                 lineNumber = 22
-                If m_options(offset, m_postOption_importance) = "True" Then
+                If m_options(optionsIndex, m_postOption_importance) = "True" Then
                     ' importance level must be the same to eliminate duplicate
                     If item.Importance <> duplicatedItem.Importance Then
                         WriteToLog("ComparePost", logEntry)
@@ -120,7 +120,7 @@ Partial Public Class UC1
 
             If identical Then
                 lineNumber = 24
-                If m_options(offset, m_postOption_sentTime) = "True" Then
+                If m_options(optionsIndex, m_postOption_sentTime) = "True" Then
                     ' only eliminate items sent within delta seconds
                     Dim secondsDifference As Integer
                     secondsDifference = Math.Abs(DateDiff(DateInterval.Second, CDate(item.SentOn), CDate(duplicatedItem.SentOn)))
@@ -137,7 +137,7 @@ Partial Public Class UC1
             ' already match.
             If identical Then
                 lineNumber = 28
-                If m_options(offset, m_postOption_body) = "True" Then
+                If m_options(optionsIndex, m_postOption_body) = "True" Then
                     ' message body must be the same to eliminate duplicate
                     bodyOld = Strip(item.body)
                     bodyNew = Strip(duplicatedItem.body)
@@ -151,7 +151,7 @@ Partial Public Class UC1
 
             If identical Then
                 lineNumber = 30
-                If m_options(offset, m_postOption_attachmentsCount) = "True" Then
+                If m_options(optionsIndex, m_postOption_attachmentsCount) = "True" Then
                     ' number of attachments must be the same to eliminate duplicate
                     If item.Attachments.Count <> duplicatedItem.Attachments.Count Then
                         WriteToLog("ComparePost", logEntry)

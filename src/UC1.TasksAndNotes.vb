@@ -25,7 +25,7 @@ Partial Public Class UC1
         ' The handler reads this marker to pick how much item detail to show. It stays 0 until the
         ' first field check runs, so an error during the type test or the opening log gets the
         ' shortest message.
-        Dim mlii_LastLineNumber As Integer
+        Dim lastLineNumber As Integer
 
         If TypeName(item) = "TaskItem" And TypeName(duplicatedItem) = "TaskItem" Then
 
@@ -38,7 +38,7 @@ Partial Public Class UC1
             ' Each check runs only while result is still True, so the first field that differs
             ' ends the comparison and later fields are never read.
             If result Then
-                mlii_LastLineNumber = 12
+                lastLineNumber = 12
                 ' The options hold text, so only the exact string "True" enables a check. Columns
                 ' 1 to 8 of row 3 select subject, due date, start date, status, importance,
                 ' percent complete, owner and body.
@@ -51,7 +51,7 @@ Partial Public Class UC1
             End If
 
             If result Then
-                mlii_LastLineNumber = 14
+                lastLineNumber = 14
                 If m_options(m_tasksIndex, m_taskOption_dueDate) = "True" Then
                     If item.DueDate <> duplicatedItem.DueDate Then
                         result = False
@@ -61,13 +61,13 @@ Partial Public Class UC1
             End If
 
             If result Then
-                mlii_LastLineNumber = 16
+                lastLineNumber = 16
                 If m_options(m_tasksIndex, m_taskOption_startDate) = "True" Then
                     ' Start dates only need to fall within m_compareWithinSeconds of each other,
                     ' and either order gives the same gap. For example, 10:00:00 and 10:00:45
                     ' differ by 45 seconds and still match when the limit is 60.
-                    Dim tmp As Integer = CInt(Math.Abs(DateDiff(DateInterval.Second, CDate(item.StartDate), CDate(duplicatedItem.StartDate))))
-                    If tmp > m_compareWithinSeconds Then
+                    Dim secondsDifference As Integer = CInt(Math.Abs(DateDiff(DateInterval.Second, CDate(item.StartDate), CDate(duplicatedItem.StartDate))))
+                    If secondsDifference > m_compareWithinSeconds Then
                         result = False
                         WriteToLog("CompareTasks", "StartDates are different: " & item.StartDate & "; " & duplicatedItem.StartDate)
                     End If
@@ -75,7 +75,7 @@ Partial Public Class UC1
             End If
 
             If result Then
-                mlii_LastLineNumber = 18
+                lastLineNumber = 18
                 If m_options(m_tasksIndex, m_taskOption_status) = "True" Then
                     If item.Status <> duplicatedItem.Status Then
                         result = False
@@ -85,7 +85,7 @@ Partial Public Class UC1
             End If
 
             If result Then
-                mlii_LastLineNumber = 20
+                lastLineNumber = 20
                 If m_options(m_tasksIndex, m_taskOption_importance) = "True" Then
                     If item.Importance <> duplicatedItem.Importance Then
                         result = False
@@ -95,7 +95,7 @@ Partial Public Class UC1
             End If
 
             If result Then
-                mlii_LastLineNumber = 22
+                lastLineNumber = 22
                 If m_options(m_tasksIndex, m_taskOption_percentComplete) = "True" Then
                     If item.PercentComplete <> duplicatedItem.PercentComplete Then
                         result = False
@@ -105,7 +105,7 @@ Partial Public Class UC1
             End If
 
             If result Then
-                mlii_LastLineNumber = 24
+                lastLineNumber = 24
                 If m_options(m_tasksIndex, m_taskOption_owner) = "True" Then
                     If item.Owner <> duplicatedItem.Owner Then
                         result = False
@@ -115,27 +115,27 @@ Partial Public Class UC1
             End If
 
             If result Then
-                mlii_LastLineNumber = 26
+                lastLineNumber = 26
                 If m_options(m_tasksIndex, m_taskOption_body) = "True" Then
-                    mlii_LastLineNumber = 182
-                    Dim item1 As String = item.body
-                    mlii_LastLineNumber = 184
+                    lastLineNumber = 182
+                    Dim body1 As String = item.body
+                    lastLineNumber = 184
                     ' Both bodies go through Strip before comparing, so they are compared in the
                     ' same form.
-                    item1 = Strip(item1)
-                    mlii_LastLineNumber = 186
-                    Dim item2 As String = duplicatedItem.body
-                    mlii_LastLineNumber = 188
-                    item2 = Strip(item2)
-                    mlii_LastLineNumber = 189
-                    If item1 <> item2 Then
+                    body1 = Strip(body1)
+                    lastLineNumber = 186
+                    Dim body2 As String = duplicatedItem.body
+                    lastLineNumber = 188
+                    body2 = Strip(body2)
+                    lastLineNumber = 189
+                    If body1 <> body2 Then
                         result = False
                         WriteToLog("CompareTasks", "Bodies are different")
                     End If
                 End If
             End If
 
-            mlii_LastLineNumber = 28
+            lastLineNumber = 28
             If result Then
                 DeleteItem(duplicatedItem, moveToFolder)
                 ' duplicatedItem is passed ByRef, so this clears the caller's reference to the
@@ -157,12 +157,12 @@ TaskEliminateDuplicate_Error:
         ' Restores the default cursor before the message box, in case a wait cursor is showing.
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
-        If mlii_LastLineNumber < 10 Then
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
-        ElseIf mlii_LastLineNumber < 11 Then
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
+        If lastLineNumber < 10 Then
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
+        ElseIf lastLineNumber < 11 Then
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
         Else
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".TaskEliminateDuplicate")
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
         TaskEliminateDuplicate = 2
@@ -182,7 +182,7 @@ TaskEliminateDuplicate_Error:
 
         On Error GoTo NoteEliminateDuplicate_Error
 
-        Dim mlii_LastLineNumber As Integer
+        Dim lastLineNumber As Integer
 
         If TypeName(item) = "NoteItem" And TypeName(duplicatedItem) = "NoteItem" Then
 
@@ -193,7 +193,7 @@ TaskEliminateDuplicate_Error:
             Dim result As Boolean = True
 
             If result Then
-                mlii_LastLineNumber = 12
+                lastLineNumber = 12
                 ' Columns 1 to 3 of row 4 select subject, color and body. Each is checked only
                 ' while the earlier enabled fields have matched.
                 If m_options(m_notesIndex, m_noteOption_subject) = "True" Then
@@ -204,7 +204,7 @@ TaskEliminateDuplicate_Error:
                 End If
             End If
             If result Then
-                mlii_LastLineNumber = 12
+                lastLineNumber = 12
                 If m_options(m_notesIndex, m_noteOption_color) = "True" Then
                     If item.Color <> duplicatedItem.Color Then
                         result = False
@@ -214,25 +214,25 @@ TaskEliminateDuplicate_Error:
             End If
 
             If result Then
-                mlii_LastLineNumber = 26
+                lastLineNumber = 26
                 If m_options(m_notesIndex, m_noteOption_body) = "True" Then
-                    mlii_LastLineNumber = 182
-                    Dim item1 As String = item.body
-                    mlii_LastLineNumber = 184
-                    item1 = Strip(item1)
-                    mlii_LastLineNumber = 186
-                    Dim item2 As String = duplicatedItem.body
-                    mlii_LastLineNumber = 188
-                    item2 = Strip(item2)
-                    mlii_LastLineNumber = 189
-                    If item1 <> item2 Then
+                    lastLineNumber = 182
+                    Dim body1 As String = item.body
+                    lastLineNumber = 184
+                    body1 = Strip(body1)
+                    lastLineNumber = 186
+                    Dim body2 As String = duplicatedItem.body
+                    lastLineNumber = 188
+                    body2 = Strip(body2)
+                    lastLineNumber = 189
+                    If body1 <> body2 Then
                         result = False
                         WriteToLog("CompareNotes", "Bodies are different")
                     End If
                 End If
             End If
 
-            mlii_LastLineNumber = 28
+            lastLineNumber = 28
             If result Then
                 DeleteItem(duplicatedItem, moveToFolder)
                 ' This clears the caller's reference as well, because the parameter is ByRef.
@@ -250,12 +250,12 @@ NoteEliminateDuplicate_Error:
 
         System.Windows.Forms.Cursor.Current = Cursors.Default
 
-        If mlii_LastLineNumber < 10 Then
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
-        ElseIf mlii_LastLineNumber < 11 Then
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
+        If lastLineNumber < 10 Then
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
+        ElseIf lastLineNumber < 11 Then
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
         Else
-            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & mlii_LastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
+            YSUtil_MsgBox("Error processing types " & TypeName(duplicatedItem) & " and " & TypeName(item) & ".  Reason: " & Err.Description & " LastLineNumber: " & lastLineNumber & vbCrLf & "Subject: " & item.Subject, MsgBoxStyle.OkOnly, Globals.m_section & ".NoteEliminateDuplicate")
         End If
         WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)
         NoteEliminateDuplicate = 2
