@@ -29,9 +29,8 @@ Partial Public Class UC1
         Dim LastLineNumber As Integer
         Dim BodyItem As String
         Dim BodyDuplicatedItem As String
-        Dim Sendstr As String
         Dim secondsDifference As Integer
-        Dim ItemLV As String
+        Dim logEntry As String
 
 
         On Error GoTo ErrorHandler
@@ -41,7 +40,7 @@ Partial Public Class UC1
         If TypeName(item) = "AppointmentItem" And TypeName(duplicatedItem) = "AppointmentItem" Then
 
             ' Header logged before each mismatch reason so the log shows which pair differed.
-            ItemLV = "Comparing appointments: " & vbNewLine & "Start Time: " & duplicatedItem.Start & " Subject: " & duplicatedItem.Subject & vbNewLine & "Start Time: " & item.Start & " Subject: " & item.Subject
+            logEntry = "Comparing appointments: " & vbNewLine & "Start Time: " & duplicatedItem.Start & " Subject: " & duplicatedItem.Subject & vbNewLine & "Start Time: " & item.Start & " Subject: " & item.Subject
             DeleteDuplicateItem = True
 
             'Are subject lines the same?
@@ -70,12 +69,8 @@ Partial Public Class UC1
                         ' 10:01:00 still match, but 10:01:01 differs.
                         If secondsDifference > m_compareWithinSeconds Then
                             DeleteDuplicateItem = False
-                            Sendstr = "CompareAppointments"
-                            WriteToLog(Sendstr, ItemLV)
-                            Sendstr = "CompareAppointments"
-                            Dim temp As String
-                            temp = "Start times are different: " & item.Start & "; " & duplicatedItem.Start
-                            WriteToLog(Sendstr, temp)
+                            WriteToLog("CompareAppointments", logEntry)
+                            WriteToLog("CompareAppointments", "Start times are different: " & item.Start & "; " & duplicatedItem.Start)
                         End If
                     End If
 
@@ -92,12 +87,8 @@ Partial Public Class UC1
                     secondsDifference = Math.Abs(DateDiff(DateInterval.Second, CDate(item.End), CDate(duplicatedItem.End)))
                     If secondsDifference > m_compareWithinSeconds Then
                         DeleteDuplicateItem = False
-                        Sendstr = "CompareAppointments"
-                        WriteToLog(Sendstr, ItemLV)
-                        Sendstr = "CompareAppointments"
-                        Dim temp As String
-                        temp = "End times are different: " & item.End & "; " & duplicatedItem.End
-                        WriteToLog(Sendstr, temp)
+                        WriteToLog("CompareAppointments", logEntry)
+                        WriteToLog("CompareAppointments", "End times are different: " & item.End & "; " & duplicatedItem.End)
                     End If
                 End If
             End If
@@ -109,12 +100,8 @@ Partial Public Class UC1
                 If m_options(m_appointmentsIndex, m_apptOption_recurrenceState) = "True" Then 'recurrence
                     If item.RecurrenceState <> duplicatedItem.RecurrenceState Then
                         DeleteDuplicateItem = False
-                        Sendstr = "CompareAppointments"
-                        WriteToLog(Sendstr, ItemLV)
-                        Sendstr = "CompareAppointments"
-                        Dim temp As String
-                        temp = "Recurrence states are different"
-                        WriteToLog(Sendstr, temp)
+                        WriteToLog("CompareAppointments", logEntry)
+                        WriteToLog("CompareAppointments", "Recurrence states are different")
                     End If
                 End If
             End If
@@ -125,12 +112,8 @@ Partial Public Class UC1
                 If m_options(m_appointmentsIndex, m_apptOption_requiredAttendees) = "True" Then 'Required Attendees
                     If item.RequiredAttendees <> duplicatedItem.RequiredAttendees Then
                         DeleteDuplicateItem = False
-                        Dim temp As String
-                        temp = "Required attendees are different"
-                        Sendstr = "CompareAppointments"
-                        WriteToLog(Sendstr, ItemLV)
-                        Sendstr = "CompareAppointments"
-                        WriteToLog(Sendstr, temp)
+                        WriteToLog("CompareAppointments", logEntry)
+                        WriteToLog("CompareAppointments", "Required attendees are different")
                     End If
                 End If
             End If
@@ -139,7 +122,6 @@ Partial Public Class UC1
             If DeleteDuplicateItem Then
                 LastLineNumber = 26
                 If m_options(m_appointmentsIndex, m_apptOption_location) = "True" Then 'ApptLocation
-                    Dim temp As String
                     Dim itemloc As String
                     Dim dupeloc As String
 
@@ -157,11 +139,8 @@ Partial Public Class UC1
 
                     If itemloc <> dupeloc Then
                         DeleteDuplicateItem = False
-                        Sendstr = "CompareAppointments"
-                        WriteToLog(Sendstr, ItemLV)
-                        Sendstr = "CompareAppointments"
-                        temp = "Locations are different"
-                        WriteToLog(Sendstr, temp)
+                        WriteToLog("CompareAppointments", logEntry)
+                        WriteToLog("CompareAppointments", "Locations are different")
                     End If
                 End If
             End If
@@ -183,12 +162,8 @@ Partial Public Class UC1
                     LastLineNumber = 189
                     If BodyItem <> BodyDuplicatedItem Then
                         DeleteDuplicateItem = False
-                        Dim temp As String
-                        temp = "Appointment bodies are different"
-                        Sendstr = "CompareAppointments"
-                        WriteToLog(Sendstr, ItemLV)
-                        Sendstr = "CompareAppointments"
-                        WriteToLog(Sendstr, temp)
+                        WriteToLog("CompareAppointments", logEntry)
+                        WriteToLog("CompareAppointments", "Appointment bodies are different")
                     End If
                 End If
             End If
@@ -199,12 +174,8 @@ Partial Public Class UC1
                 If m_options(m_appointmentsIndex, m_apptOption_categories) = "True" Then 'categories
                     If item.Categories <> duplicatedItem.Categories Then
                         DeleteDuplicateItem = False
-                        Sendstr = "CompareAppointments"
-                        WriteToLog(Sendstr, ItemLV)
-                        Sendstr = "CompareAppointments"
-                        Dim temp As String
-                        temp = "Categories are different"
-                        WriteToLog(Sendstr, temp)
+                        WriteToLog("CompareAppointments", logEntry)
+                        WriteToLog("CompareAppointments", "Categories are different")
                     End If
                 End If
             End If
@@ -217,11 +188,8 @@ Partial Public Class UC1
             End If
 
         Else
-            Dim temp As String
-            temp = "Incorrect types passed in: " & TypeName _
-                   (item) & " and " & TypeName(duplicatedItem)
-            Sendstr = "CompareAppointments"
-            WriteToLog(Sendstr, temp)
+            WriteToLog("CompareAppointments", "Incorrect types passed in: " & TypeName _
+                   (item) & " and " & TypeName(duplicatedItem))
 
         End If
         Exit Function

@@ -18,7 +18,7 @@ Partial Public Class UC1
         Dim bRet As Integer = 0
         On Error GoTo EndsHere
 
-        Dim Z As String            'string of characters representing strings to compare.
+        Dim logEntry As String            'string of characters representing strings to compare.
         Dim Z1 As String
         Dim Z2 As String
         Dim zBody1 As String       'string of characters representing body to compare.
@@ -69,7 +69,7 @@ Partial Public Class UC1
 
             ' This summary is built once and written to the log ahead of each difference message,
             ' so every logged difference shows both contacts.
-            Z = "Comparing: " & vbCrLf & "FullName: " & duplicatedItem.FullName & " CompanyName: " & duplicatedItem.CompanyName & vbCrLf & _
+            logEntry = "Comparing: " & vbCrLf & "FullName: " & duplicatedItem.FullName & " CompanyName: " & duplicatedItem.CompanyName & vbCrLf & _
                 "FullName: " & item.FullName & " CompanyName: " & item.CompanyName
 
             iLast = 110
@@ -105,7 +105,7 @@ Partial Public Class UC1
 
                     If zFirstName1 <> zFirstName2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "First names are different")
                     End If
                 End If
@@ -134,7 +134,7 @@ Partial Public Class UC1
                     ' company fields.
                     If item.FileAs <> duplicatedItem.FileAs Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "File As fields are different")
                     End If
                 End If
@@ -150,7 +150,7 @@ Partial Public Class UC1
 
                     If zBusAddr1 <> zBusAddr2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Business addresses are different")
                     End If
                 End If
@@ -166,7 +166,7 @@ Partial Public Class UC1
 
                     If zHomeAddr1 <> zHomeAddr2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Home addresses are different")
                     End If
                 End If
@@ -184,7 +184,7 @@ Partial Public Class UC1
                     ' differ only in what it removes count as equal.
                     If zBusPhone1 <> zBusPhone2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Business telephone numbers are different")
                     End If
 
@@ -196,7 +196,7 @@ Partial Public Class UC1
 
                     If zBusPhone1 <> zBusPhone2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Business 2 telephone numbers are different")
                     End If
                 End If
@@ -212,7 +212,7 @@ Partial Public Class UC1
 
                     If zBusPhone1 <> zBusPhone2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Business fax numbers are different")
                     End If
                 End If
@@ -228,17 +228,17 @@ Partial Public Class UC1
                     'Check the 3 E-mail addresses...
                     If item.Email1Address <> duplicatedItem.Email1Address Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Email (1) addresses are different")
                     End If
                     If item.Email2Address <> duplicatedItem.Email2Address Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Email (2) addresses are different")
                     End If
                     If item.Email3Address <> duplicatedItem.Email3Address Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Email (3) addresses are different")
                     End If
                 End If
@@ -255,7 +255,7 @@ Partial Public Class UC1
 
                     If zHomePhone1 <> zHomePhone2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Home telephone numbers are different")
                     End If
 
@@ -264,7 +264,7 @@ Partial Public Class UC1
 
                     If zHomePhone1 <> zHomePhone2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Home telephone 2 numbers are different")
                     End If
                 End If
@@ -281,7 +281,7 @@ Partial Public Class UC1
 
                     If zHomePhone1 <> zHomePhone2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Mobile telephone numbers are different")
                     End If
                 End If
@@ -300,7 +300,7 @@ Partial Public Class UC1
 
                     If zBody1 <> zBody2 Then
                         bAllSame = False
-                        WriteToLog("CompareContacts", Z)
+                        WriteToLog("CompareContacts", logEntry)
                         WriteToLog("CompareContacts", "Bodies are different")
                     End If
                 End If
@@ -328,16 +328,16 @@ EndsHere:
         If iLast < 10 Then
             CYSUtil.YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & _
                 " and " & TypeName(item) & ".  Reason: " & Err.Description & _
-                " LastLineNumber: " & iLast, CType(0, MsgBoxResult), "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
+                " LastLineNumber: " & iLast, 0, "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
         ElseIf iLast < 12 Then
             CYSUtil.YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & _
                 " and " & TypeName(item) & ".  Reason: " & Err.Description & _
-                " LastLineNumber: " & iLast & vbCrLf & "Name: " & item.LastNameAndFirstName, CType(0, MsgBoxResult), "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
+                " LastLineNumber: " & iLast & vbCrLf & "Name: " & item.LastNameAndFirstName, 0, "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
         Else
             CYSUtil.YSUtil_MsgBox("Error processing type " & TypeName(duplicatedItem) & _
                 " and " & TypeName(item) & ".  Reason: " & Err.Description & _
                 " LastLineNumber: " & iLast & vbCrLf & "Name: " & item.LastNameAndFirstName & _
-                vbCrLf & "Company Name: " & item.CompanyName, CType(0, MsgBoxResult), "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
+                vbCrLf & "Company Name: " & item.CompanyName, 0, "DuplicateEliminatorContacts.ContactsEliminateDuplicate")
         End If
 
         WriteToReport("Eliminate Duplicates Report.txt", "Error processing type " & TypeName(duplicatedItem) & _
