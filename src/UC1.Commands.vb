@@ -401,10 +401,8 @@ bye:
             ' only if the user answers Yes.
             If idx = 0 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olMailItem Then
-                    ' The style 65540 + 256 + 32 is MsgBoxSetForeground (65536) plus YesNo (4),
-                    ' DefaultButton2 (256) and Question (32). The prompt comes to the front, and
-                    ' pressing Enter answers No.
-                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 86), 65540 + 256 + 32, YSUtil_GetHelpForControl(m_langStrings, 85))
+                    ' The prompt comes to the front, and pressing Enter answers No.
+                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 86), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
@@ -414,7 +412,7 @@ bye:
                 End If
             ElseIf idx = 1 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olContactItem Then
-                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 87), 65540 + 256 + 32, YSUtil_GetHelpForControl(m_langStrings, 85))
+                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 87), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
@@ -424,7 +422,7 @@ bye:
                 End If
             ElseIf idx = 2 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olAppointmentItem Then
-                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 88), 65540 + 256 + 32, YSUtil_GetHelpForControl(m_langStrings, 85))
+                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 88), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
@@ -434,7 +432,7 @@ bye:
                 End If
             ElseIf idx = 3 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olTaskItem Then
-                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 127), 65540 + 256 + 32, YSUtil_GetHelpForControl(m_langStrings, 85))
+                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 127), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
@@ -444,7 +442,7 @@ bye:
                 End If
             ElseIf idx = 4 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olNoteItem Then
-                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 128), 65540 + 256 + 32, YSUtil_GetHelpForControl(m_langStrings, 85))
+                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 128), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
@@ -454,7 +452,7 @@ bye:
                 End If
             ElseIf idx = 5 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olJournalItem Then
-                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 129), 65540 + 256 + 32, YSUtil_GetHelpForControl(m_langStrings, 85))
+                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 129), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
@@ -464,7 +462,7 @@ bye:
                 End If
             ElseIf idx = 6 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olPostItem Then
-                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 130), 65540 + 256 + 32, YSUtil_GetHelpForControl(m_langStrings, 85))
+                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 130), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing
@@ -474,7 +472,7 @@ bye:
                 End If
             ElseIf idx = 7 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olMailItem Then
-                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 131), 65540 + 256 + 32, YSUtil_GetHelpForControl(m_langStrings, 85))
+                    ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 131), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
                         myOlNameSpace = Nothing

@@ -702,7 +702,7 @@ ErrHandler:
 ErrHandler:
         ' The message is language string 83 from m_langStrings, so UserControl_Show must have
         ' loaded the strings before any validation runs.
-        MsgBox(YSUtil_GetHelpForControl(m_langStrings, CStr(83)), MsgBoxStyle.MsgBoxSetForeground, "DupElim")
+        MsgBox(YSUtil_GetHelpForControl(m_langStrings, 83), MsgBoxStyle.MsgBoxSetForeground, "DupElim")
         Cancel = True
         Err.Clear()
 EventExitSub:

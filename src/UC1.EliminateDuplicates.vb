@@ -360,19 +360,16 @@ ehDup:
             strMsg = "Error processing types " & TypeName(vCurrIndex) & " and " & TypeName(vPrevIndex) & _
                      " at line " & CStr(procSection) & ".  Reason: " & Err.Description & _
                      vbCrLf & "Subject: " & vCurrIndex.Subject
-            retVal = 0
-            YSUtil_MsgBox(strMsg, retVal, Globals.m_section & ".EliminateDuplicates")
+            YSUtil_MsgBox(strMsg, 0, Globals.m_section & ".EliminateDuplicates")
         ElseIf (Not (vPrevIndex) Is Nothing) Then
             strMsg = "Error processing types " & TypeName(vCurrIndex) & " and " & TypeName(vPrevIndex) & _
                      ".  Reason: " & Err.Description & " LastLineNumber: " & CStr(procSection) & _
                      vbCrLf & "Subject: " & vPrevIndex.Subject
-            retVal = 0
-            YSUtil_MsgBox(strMsg, retVal, Globals.m_section & ".EliminateDuplicates")
+            YSUtil_MsgBox(strMsg, 0, Globals.m_section & ".EliminateDuplicates")
         Else
             strMsg = "Error processing types " & TypeName(vCurrIndex) & " and " & TypeName(vPrevIndex) & _
                      ".  Reason: " & Err.Description & " LastLineNumber: " & CStr(procSection)
-            retVal = 0
-            YSUtil_MsgBox(strMsg, retVal, Globals.m_section & ".EliminateDuplicates")
+            YSUtil_MsgBox(strMsg, 0, Globals.m_section & ".EliminateDuplicates")
         End If
 
         Err.Clear()

@@ -16,7 +16,6 @@ Partial Public Class UC1
         ' to errHandler and skips every later section. Tabs loaded before the failure keep their
         ' new values. Later tabs keep whatever they showed before.
         On Error GoTo errHandler
-        Dim c_numTabs As Integer = 2
         Dim nTab As Short
         Dim h As String
 
