@@ -1,4 +1,4 @@
-''' <summary>Jobs 13-16: Eliminate Duplicates on the Notes, Journals, Posts and Emails Across Folders tabs.</summary>
+''' <summary>Eliminate Duplicates on the Notes, Journals, Posts and Emails Across Folders tabs.</summary>
 Public Class EliminateMoreTests
 
     <Fact>

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports ElnetoShared
 
-''' <summary>Jobs 9-12: Eliminate Duplicates on the Emails, Contacts, Appointments and Tasks tabs.</summary>
+''' <summary>Eliminate Duplicates on the Emails, Contacts, Appointments and Tasks tabs.</summary>
 Public Class EliminateTests
 
     Friend Shared Function Store(ByVal folders As String) As String

@@ -1,4 +1,4 @@
-''' <summary>Jobs 5-7: choosing the folders to scan, to compare against and to move to.</summary>
+''' <summary>Choosing the folders to scan, to compare against and to move to.</summary>
 Public Class FolderTests
 
     Private Const Mailbox As String =

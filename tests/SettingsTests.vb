@@ -1,6 +1,6 @@
 Imports ElnetoShared
 
-''' <summary>Jobs 4 and 8: editing marks the page dirty; Apply saves every tab and a new page shows it.</summary>
+''' <summary>Editing marks the page dirty; Apply saves every tab and a new page shows it.</summary>
 Public Class SettingsTests
 
     <Fact>

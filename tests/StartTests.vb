@@ -1,6 +1,6 @@
 Imports ElnetoShared
 
-''' <summary>Jobs 1-3: the page opens in its host, shows the installed products' tabs and hot help.</summary>
+''' <summary>The page opens in its host, shows the installed products' tabs and hot help.</summary>
 Public Class StartTests
 
     <Fact>
