@@ -151,10 +151,10 @@ Partial Public Class UC1
             localizedFolderName = lblFolderName8
         End If
 
-        ' em records the last step reached, and ErrHandler prints it as the "line" where a failure
+        ' errLoc records the last step reached, and ErrHandler prints it as the "line" where a failure
         ' happened. Each step sets its own value, so a new step needs a number not used elsewhere
         ' in this method.
-        Dim em As Integer = 2
+        Dim errLoc As Integer = 2
 
 
         Dim engine As IEngineAPI
@@ -177,7 +177,7 @@ Partial Public Class UC1
                 moveToFolder = engine.YSGetFolder(moveToFolderInfo.EntryId, moveToFolderInfo.StoreId)
             End If
 
-            em = 4
+            errLoc = 4
 
             ' Nothing has been changed yet at this point, so leaving here keeps the button text
             ' and enabled state as they were.
@@ -194,7 +194,7 @@ Partial Public Class UC1
             moveToFolder = Nothing
         End If
 
-        em = 6
+        errLoc = 6
 
         deleteButton.Text = YSUtil_GetHelpForControl(m_langStrings, 96)
         deleteButton.Enabled = False
@@ -214,7 +214,7 @@ Partial Public Class UC1
         ' comparisons.
         If indexType = 7 Then
 
-            em = 8
+            errLoc = 8
 
 
             ' This opens the report for the run before any folder is processed. WriteToLog adds
@@ -225,7 +225,7 @@ Partial Public Class UC1
 
             For cfoldersIdx = 1 To folders.Count
 
-                em = 10
+                errLoc = 10
 
                 folderName = CType(folders.Item(cfoldersIdx), CFolder)
 
@@ -235,14 +235,14 @@ Partial Public Class UC1
 
                     For aflIdx = 1 To m_duplicatesAcrossFolderList.Count
 
-                        em = 12
+                        errLoc = 12
 
                         acrossFolderInfo = CType(m_duplicatesAcrossFolderList(aflIdx), CFolder)
 
                         acrossFolder = engine.YSGetFolder(acrossFolderInfo.EntryId, acrossFolderInfo.StoreId)
 
                         If Not acrossFolder Is Nothing Then
-                            em = 14
+                            errLoc = 14
                             Dim recursive As Boolean
 
                             recursive = False
@@ -255,7 +255,7 @@ Partial Public Class UC1
                                 If folderName.EntryId = acrossFolderInfo.EntryId Then
                                     If folderName.StoreId = acrossFolderInfo.StoreId Then
 
-                                        em = 16
+                                        errLoc = 16
 
                                         recursive = True
 
@@ -271,7 +271,7 @@ Partial Public Class UC1
                             End If
 
                             If Not recursive Then
-                                em = 18
+                                errLoc = 18
                                 eliminationCount = EliminateDuplicatesAcrossFolders(folder, acrossFolder, moveToFolder)
                             End If
                             ' EliminateDuplicates and EliminateDuplicatesAcrossFolders return -1
@@ -300,11 +300,11 @@ Partial Public Class UC1
             Next
         Else
 
-            em = 30
+            errLoc = 30
 
             For folderIndex = 1 To folders.Count
 
-                em = 32
+                errLoc = 32
 
                 folderName = CType(folders.Item(folderIndex), CFolder)
 
@@ -313,7 +313,7 @@ Partial Public Class UC1
 
                 If Not folder Is Nothing Then
 
-                    em = 34
+                    errLoc = 34
 
                     eliminationCount = EliminateDuplicates(indexType, folder, moveToFolder)
 
@@ -333,12 +333,12 @@ Partial Public Class UC1
 
         End If
 
-        em = 40
+        errLoc = 40
 
         deleteButton.Text = YSUtil_GetHelpForControl(m_langStrings, 97)
         deleteButton.Enabled = True
 
-        em = 42
+        errLoc = 42
         Dim boxStyle As Integer
         Dim ans As MsgBoxResult
 
@@ -388,7 +388,7 @@ Partial Public Class UC1
                 foldersText = foldersText & YSUtil_GetHelpForControl(m_langStrings, 120)
             End If
 
-            em = 46
+            errLoc = 46
 
             ' In across mode the reported folder count is the size of the across list, not the
             ' selected list.
@@ -399,7 +399,7 @@ Partial Public Class UC1
             End If
 
             foldersText = foldersText & YSUtil_GetHelpForControl(m_langStrings, 118) & foldersCount & YSUtil_GetHelpForControl(m_langStrings, 119)
-            em = 48
+            errLoc = 48
 
             If foldersCount > 1 Then
                 foldersText = foldersText & YSUtil_GetHelpForControl(m_langStrings, 121)
@@ -429,7 +429,7 @@ Partial Public Class UC1
         Exit Sub
 
 ErrHandler:
-        nextLine = "Error occurred at line " & em & ".  Reason: " & Err.Description
+        nextLine = "Error occurred at line " & errLoc & ".  Reason: " & Err.Description
 
         YSUtil_MsgBox(nextLine, 0, m_section & ".DeleteDuplicates")
         ' The button gets back its text and is enabled again, as at the end of a run.

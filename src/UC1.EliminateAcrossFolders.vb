@@ -17,7 +17,7 @@ Partial Public Class UC1
 On Error GoTo ProcError
 
     ' Holds the last step reached. The error handler reports it as the line number.
-    Dim intD As Integer = 2
+    Dim errLoc As Integer = 2
     Dim myDuplicatedItems As Outlook.Items
     Dim myDeletedItems As Outlook.Items
 
@@ -71,7 +71,7 @@ On Error GoTo ProcError
       WriteToLog("EliminateDuplicatesAcrossFolders", "Max Duplicates: " & m_maxDuplicates)
       WriteToLog("EliminateDuplicatesAcrossFolders", "Compare Times Within: " & m_compareWithinSeconds)
 
-      intD = 4
+      errLoc = 4
       strSort = "[Subject], [SenderName]"
       If strSort = "" Then
         MsgBox(YSUtil_GetHelpForControl(m_langStrings, 107) & vbCrLf & YSUtil_GetHelpForControl(m_langStrings, 108), MsgBoxStyle.OkOnly, YSUtil_GetHelpForControl(m_langStrings, 104))
@@ -80,12 +80,12 @@ On Error GoTo ProcError
         Exit Function
       End If
 
-      intD = 6
+      errLoc = 6
       ' Sort applies only to this Items object, so the sorted collections are kept in variables
       ' and indexed, not re-read from the folder.
       myDuplicatedItems = olFolder.Items
       myDuplicatedItems.Sort(strSort)
-      intD = 7
+      errLoc = 7
       myDeletedItems = olCompareAgainstFolder.Items
       myDeletedItems.Sort(strSort)
 
@@ -97,7 +97,7 @@ On Error GoTo ProcError
       duplicatedCount = 0
       keepChecking = True
       On Error Resume Next
-      intD = 8
+      errLoc = 8
       If myDuplicatedItems.Count >= 1 Then
         lblFolderName8.Text = olFolder.Name
         ProgressBar8.Maximum = startingLen
@@ -113,7 +113,7 @@ On Error GoTo ProcError
           progressText = counter & " of " & n & " in " & olCompareAgainstFolder.Name
           WriteToLog("EliminateDuplicatesAcrossFolders", progressText)
           lblCompareAgainstFolderName.Text = progressText
-          intD = 14
+          errLoc = 14
           DuplicatedItem = myDeletedItems(k)
           If DuplicatedItem Is Nothing Then
             WriteToLog("EliminateDuplicatesAcrossFolders", "Typename(DuplicatedItem): Nothing (skipping index: " & k & ")")
@@ -123,15 +123,15 @@ On Error GoTo ProcError
           ' The inner bound is the folder's count now, so items removed in an earlier pass are not
           ' fetched.
           For i = myDuplicatedItems.Count To 1 Step -1
-            intD = 10
+            errLoc = 10
             ' Because i counts down, this maps it to 1..Maximum. For startingLen = 50, i = 50
             ' gives 1 and i = 1 gives 50.
             ProgressBar8.Value = ProgressBar8.Maximum - i + 1
             Application.DoEvents()
 
-            intD = 12
+            errLoc = 12
             olItem = myDuplicatedItems(i)
-            intD = 16
+            errLoc = 16
             ' A compare call that fails leaves 0, not the previous item's result.
             result = 0
 
@@ -177,7 +177,7 @@ On Error GoTo ProcError
               End If
             End If
 
-            intD = 26
+            errLoc = 26
             ' Each item is released before the next one is fetched.
             YSUtil_DestroyComObject(olItem)
             olItem = Nothing
@@ -206,7 +206,7 @@ bye_bye:
     Err.Clear()
 
 On Error GoTo ProcError
-    intD = 28
+    errLoc = 28
     ProgressBar8.Value = ProgressBar8.Minimum
     EliminateDuplicatesAcrossFolders = duplicatedCount
     WriteToLog("EliminateDuplicatesAcrossFolders", "Eliminated Count: " & duplicatedCount & " have been eliminated")
@@ -216,15 +216,15 @@ Exit Function
 ProcError:
     Cursor.Current = Cursors.Default
     If Not DuplicatedItem Is Nothing Then
-      YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & " at line " & intD & ".  Reason: " &
+      YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & " at line " & errLoc & ".  Reason: " &
           Err.Description & vbCrLf & "Subject: " & DuplicatedItem.Subject, vbOKOnly, Globals.m_section & ".EliminateDuplicatesAcrossFolders")
     Else
       If Not olItem Is Nothing Then
         YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & ".  Reason: " &
-          Err.Description & " LastLineNumber: " & intD & vbCrLf & "Subject: " & olItem.Subject, vbOKOnly, Globals.m_section & ".EliminateDuplicatesAcrossFolders")
+          Err.Description & " LastLineNumber: " & errLoc & vbCrLf & "Subject: " & olItem.Subject, vbOKOnly, Globals.m_section & ".EliminateDuplicatesAcrossFolders")
       Else
         YSUtil_MsgBox("Error processing types " & TypeName(DuplicatedItem) & " and " & TypeName(olItem) & ".  Reason: " &
-           Err.Description & " LastLineNumber: " & intD, vbOKOnly, Globals.m_section & ".EliminateDuplicatesAcrossFolders")
+           Err.Description & " LastLineNumber: " & errLoc, vbOKOnly, Globals.m_section & ".EliminateDuplicatesAcrossFolders")
       End If
     End If
     WriteToReport("Eliminate Duplicates Report.txt", "Data error occurred.  Run the 'Inbox Repair Tool' (see Outlook Help for how to run it).", True)

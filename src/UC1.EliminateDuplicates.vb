@@ -81,7 +81,7 @@ Partial Public Class UC1
         Dim strSort As String
         Dim strMsg As String
         Dim iEng As ElnetoInterfaceEngine.IEngineAPI
-        Dim pgNav As C1.Win.C1SuperTooltip.C1SuperLabel = Nothing
+        Dim localizedFolderName As C1.Win.C1SuperTooltip.C1SuperLabel = Nothing
         Dim progBar As ProgressBar = Nothing
         Dim isInDemo As Boolean
 
@@ -130,44 +130,44 @@ Partial Public Class UC1
             Call WriteToLog("EliminateDuplicates", "A) Items.Count: " & CStr(oItems.Count))
             If indexType = 0 Then
                 strSort = MakeEmailSortString()
-                pgNav = lblFolderName1
+                localizedFolderName = lblFolderName1
                 progBar = ProgressBar1
             ElseIf indexType = 1 Then
                 strSort = MakeContactSortString()
-                pgNav = lblFolderName2
+                localizedFolderName = lblFolderName2
                 progBar = ProgressBar2
             ElseIf indexType = 2 Then
                 strSort = MakeApptSortString()
-                pgNav = lblFolderName3
+                localizedFolderName = lblFolderName3
                 progBar = ProgressBar3
             ElseIf indexType = 3 Then
                 strSort = MakeTaskSortString()
-                pgNav = lblFolderName4
+                localizedFolderName = lblFolderName4
                 progBar = ProgressBar4
 
             ElseIf indexType = 4 Then
                 strSort = MakeNoteSortString()
-                pgNav = lblFolderName5
+                localizedFolderName = lblFolderName5
                 progBar = ProgressBar5
 
             ElseIf indexType = 5 Then
                 strSort = MakeJournalSortString()
-                pgNav = lblFolderName6
+                localizedFolderName = lblFolderName6
                 progBar = ProgressBar6
 
             ElseIf indexType = 6 Then
                 strSort = MakePostSortString()
-                pgNav = lblFolderName7
+                localizedFolderName = lblFolderName7
                 progBar = ProgressBar7
 
             ElseIf indexType = 7 Then
                 strSort = MakeAcrossSortString()
-                pgNav = lblFolderName8
+                localizedFolderName = lblFolderName8
                 progBar = ProgressBar8
 
             End If
             ' An empty sort string also results when indexType is outside 0 to 7. Returning here
-            ' keeps pgNav and progBar, which are still Nothing, from being used.
+            ' keeps localizedFolderName and progBar, which are still Nothing, from being used.
             If (strSort = "") Then
                 MsgBox(YSUtil_GetHelpForControl(m_langStrings, 107) & vbCrLf & YSUtil_GetHelpForControl(m_langStrings, 108), MsgBoxStyle.OkOnly, YSUtil_GetHelpForControl(m_langStrings, 104))
                 nRet = -1
@@ -207,7 +207,7 @@ Partial Public Class UC1
             If (oItems.Count > 1) Then
                 procSection = 802
 
-                pgNav.Text = olFolder.Name
+                localizedFolderName.Text = olFolder.Name
                 progBar.Maximum = oItems.Count
                 progBar.Minimum = 1
                 Dim frm As Form = Me.ParentForm
