@@ -56,8 +56,7 @@ Partial Public Class UC1
         SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorEmails", "MoveToFolderEntryId", m_moveToFolderList(m_emailIndex).EntryId)
         SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorEmails", "MoveToFolderStoreId", m_moveToFolderList(m_emailIndex).StoreId)
         ' The second index of m_options is a field number within the item type, starting at 1.
-        ' Each key name is bound to a fixed index, so renumbering the options means changing these
-        ' lines as well.
+        ' Each key name is bound to one of the option constants.
         SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorEmails", "IncludeSubject", m_options(m_emailIndex, m_emailOption_subject))
         SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorEmails", "IncludeBody", m_options(m_emailIndex, m_emailOption_body))
         SaveSetting(YSUtil_GetAppTitle, "DuplicateEliminatorEmails", "IncludeAttachmentsCount", m_options(m_emailIndex, m_emailOption_attachments))
