@@ -401,7 +401,6 @@ bye:
             ' only if the user answers Yes.
             If idx = 0 Then
                 If myOlFolder.DefaultItemType <> Outlook.OlItemType.olMailItem Then
-                    ' The prompt comes to the front, and pressing Enter answers No.
                     ans = MsgBox(YSUtil_GetHelpForControl(m_langStrings, 84) & myOlFolder.Name & YSUtil_GetHelpForControl(m_langStrings, 86), MsgBoxStyle.MsgBoxSetForeground Or MsgBoxStyle.YesNo Or MsgBoxStyle.DefaultButton2 Or MsgBoxStyle.Question, YSUtil_GetHelpForControl(m_langStrings, 85))
                     If ans = vbNo Then
                         myOlFolder = Nothing
